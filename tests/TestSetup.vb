@@ -13,6 +13,45 @@ Module TestSetup
         Return Folder
     End Function
 
+    ' A data folder whose three data files are made from the sample SQL in stubs/data.
+    Function SampleDataFolder() As String
+        Dim Folder As String = NewDataFolder()
+        For Each Name As String In {"PAF_FULL", "PAF_THOURGHFARE", "PAF_POSTZON"}
+            Dim Sql As String = IO.File.ReadAllText(IO.Path.Combine(RepoDir, "stubs", "data", Name & ".sql"))
+            IO.File.Delete(IO.Path.Combine(Folder, Name & ".dat"))
+            Using Conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(Folder, Name & ".dat"))
+                Conn.Open()
+                Using Cmd As New Mono.Data.Sqlite.SqliteCommand(Sql, Conn)
+                    Cmd.ExecuteNonQuery()
+                End Using
+            End Using
+        Next
+        Return Folder
+    End Function
+
+    Function RepoDir() As String
+        Dim Dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until IO.Directory.Exists(IO.Path.Combine(Dir, "stubs"))
+            Dir = IO.Path.GetDirectoryName(Dir.TrimEnd(IO.Path.DirectorySeparatorChar))
+        Loop
+        Return Dir
+    End Function
+
+    ' Runs Action and closes each message box or dialog it opens (as its user would) until it returns.
+    Sub CloseBoxesDuring(ByVal Action As Action)
+        Dim Watcher As New Threading.Timer(
+            Sub(State)
+                For Each Box As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
+                    If Box.Modal Then Box.BeginInvoke(New Action(AddressOf Box.Close))
+                Next
+            End Sub, Nothing, 300, 300)
+        Try
+            Action()
+        Finally
+            Watcher.Dispose()
+        End Try
+    End Sub
+
     Function LocalLookup(ByVal Folder As String) As IxdaBex.IxdaBex
         Dim Lookup As New IxdaBex.IxdaBex(Folder)
         Lookup.LMSetDataPath(Folder)

@@ -425,7 +425,7 @@ ExitFunction:
         If Asc(Left(CValue, 1)) < 33 Then
             DLLToDate = DateSerial(1900, 1, 1)
         Else
-            DLLToDate = CDate(Right(CValue, 2) & "/" & Mid(CValue, 5, 2) & "/" & Left(CValue, 4))
+            DLLToDate = DateSerial(Left(CValue, 4), Mid(CValue, 5, 2), Right(CValue, 2))
         End If
 
     End Function

@@ -216,6 +216,7 @@ Friend Class zManager
     End Function
 
     Private Function GetDriveName(ByVal DriveLetter As String)
+        If Mid(DriveLetter, 2, 1) <> ":" Then Return "" ' no drive letter, no mapped drive
 
         Dim Namestring As String
         ' The buffer and the size passed as 100 must agree. Trim removes the unused padding.

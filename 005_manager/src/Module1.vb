@@ -61,7 +61,7 @@ Module Module1
         If Asc(Left(CValue, 1)) < 33 Then
             DLLToDate = DateSerial(1900, 1, 1)
         Else
-            DLLToDate = Right(CValue, 2) + "/" + Mid(CValue, 5, 2) + "/" + Left(CValue, 4)
+            DLLToDate = DateSerial(Left(CValue, 4), Mid(CValue, 5, 2), Right(CValue, 2))
         End If
     End Function
 

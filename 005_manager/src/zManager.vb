@@ -222,6 +222,7 @@ Public Class zManager
         GetDataStorageComputerName = UCase(ThisComputersName)
     End Function
     Private Function GetDriveName(ByVal DriveLetter As String)
+        If Mid(DriveLetter, 2, 1) <> ":" Then Return "" ' no drive letter, no mapped drive
         ' The buffer holds 100 characters, and the length passed to WNetGetConnection must match
         ' that size.
         Dim drivename As String = Space(100)
