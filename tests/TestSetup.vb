@@ -52,6 +52,26 @@ Module TestSetup
         End Try
     End Sub
 
+    ' The stand-in server, started once on a free port.
+    Private ServerPort As Integer
+    Function ServerURL() As String
+        If ServerPort = 0 Then
+            Dim Probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            Probe.Start()
+            ServerPort = CType(Probe.LocalEndpoint, Net.IPEndPoint).Port
+            Probe.Stop()
+            StandInServer.Server.Start(ServerPort)
+        End If
+        Return "http://127.0.0.1:" & ServerPort
+    End Function
+
+    Function InternetLookup(ByVal DataKey As String) As IxdaBex.IxdaBex
+        Dim Lookup As New IxdaBex.IxdaBex(IO.Path.GetTempPath())
+        Lookup.SetServiceURL(ServerURL())
+        Lookup.SetDataKey(DataKey)
+        Return Lookup
+    End Function
+
     Function LocalLookup(ByVal Folder As String) As IxdaBex.IxdaBex
         Dim Lookup As New IxdaBex.IxdaBex(Folder)
         Lookup.LMSetDataPath(Folder)

@@ -576,7 +576,7 @@ ErrorHandler:
         Resume ExitHere
     End Function
 
-    Public Function GetInternetLicenseDetails(ByVal SearchType As String, ByVal errormessage As String, ByVal validlicense As String, ByVal licensestatustext As String, ByVal ondemo As String, ByVal demoarea As String, ByVal demoexpire As String, ByVal REID As String) As Boolean
+    Public Function GetInternetLicenseDetails(ByVal SearchType As String, ByRef errormessage As String, ByRef validlicense As String, ByRef licensestatustext As String, ByRef ondemo As String, ByRef demoarea As String, ByRef demoexpire As String, ByRef REID As String) As Boolean
         If ServerURL = "" Then ServerURL = ServerURL_Setto
         Dim Found As Boolean
         Dim URL As String = ServerURL & "/xmlservice/XMLAccountInfo.aspx"

@@ -335,7 +335,7 @@ ErrorHandler:
         OneLostFocus()
     End Sub
 
-    Public Sub Inp_Validate(ByVal Index As Long, ByVal Cancel As Boolean)
+    Public Sub Inp_Validate(ByVal Index As Long, ByRef Cancel As Boolean)
         Select Case Index
             Case 1 'Line1Control (organisation)
             Case 2 'Line2Control
@@ -589,7 +589,7 @@ ErrorHandler:
         On Error Resume Next
         Exit Sub
 ErrorHandler:
-        MsgBox(LastPos, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxSetForeground, "TelteLix .NET assembly")
+        MsgBox(ErrorMess, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxSetForeground, "TelteLix .NET assembly")
     End Sub
 
     Public Function GetLookupListVersion() As String

@@ -422,23 +422,23 @@ Friend Class frmAddress
         Call AdvSearch.Inp_Keyup()
     End Sub
 
-    Private Sub Lines1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Lines0.KeyUp
+    Private Sub Lines1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Lines1.KeyUp
         Call AdvSearch.Inp_Keyup()
     End Sub
 
-    Private Sub Lines2_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Lines0.KeyUp
+    Private Sub Lines2_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Lines2.KeyUp
         Call AdvSearch.Inp_Keyup()
     End Sub
 
-    Private Sub InpTownComb_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Lines0.KeyUp
+    Private Sub InpTownComb_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles InpTownComb.KeyUp
         Call AdvSearch.Inp_Keyup()
     End Sub
 
-    Private Sub InpCountiesComb_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Lines0.KeyUp
+    Private Sub InpCountiesComb_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles InpCountiesComb.KeyUp
         Call AdvSearch.Inp_Keyup()
     End Sub
 
-    Private Sub InpPostcodeComb_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Lines0.KeyUp
+    Private Sub InpPostcodeComb_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles InpPostcodeComb.KeyUp
         Call AdvSearch.Inp_Keyup()
     End Sub
 
@@ -446,11 +446,11 @@ Friend Class frmAddress
         Call AdvSearch.Inp_LostFocus(1)
     End Sub
 
-    Private Sub Lines1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lines0.LostFocus
+    Private Sub Lines1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lines1.LostFocus
         Call AdvSearch.Inp_LostFocus(2)
     End Sub
 
-    Private Sub Lines2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lines0.LostFocus
+    Private Sub Lines2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lines2.LostFocus
         Call AdvSearch.Inp_LostFocus(3)
     End Sub
 
@@ -506,11 +506,11 @@ Friend Class frmAddress
 
     End Sub
 
-    Private Sub InpCountiesComb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InpTownComb.SelectedIndexChanged
+    Private Sub InpCountiesComb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InpCountiesComb.SelectedIndexChanged
 
     End Sub
 
-    Private Sub InpPostcodeComb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InpTownComb.SelectedIndexChanged
+    Private Sub InpPostcodeComb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InpPostcodeComb.SelectedIndexChanged
 
     End Sub
 
