@@ -126,7 +126,7 @@ Public Module AddressService
     Public Function SearchForAddressAdv(ByVal Query As NameValueCollection) As String
         Dim Refused As String = Refusal(Query)
         If Refused IsNot Nothing Then Return Refused
-        Dim Has = Function(Field As String, Value As String) Value = "" OrElse UCase(Field).Contains(UCase(Value))
+        Dim Has = Function(Field As String, Value As String) Value = "" OrElse UCase(Field).Contains(UCase(Value).TrimEnd("*"c))
         Dim Found As List(Of Address) = Addresses().Where(Function(A) Has(A.Organisation, Query("company")) AndAlso
             Has(A.Premise, Query("house")) AndAlso Has(A.Street, Query("street")) AndAlso Has(A.Town, Query("town")) AndAlso
             Has(A.County, Query("county")) AndAlso (Query("postcodearea") = "" OrElse A.Area = UCase(Query("postcodearea")))).ToList()
@@ -163,10 +163,11 @@ Public Module AddressService
             Tag("ondemo", "No") & Tag("demoarea", "") & Tag("demoexpire", "") & Tag("resellerid", ""))
     End Function
 
-    ' The advanced search's lists: postcode areas, towns and counties of the address data.
+    ' The advanced search's lists: postcode areas, towns and counties of the address data, each
+    ' item followed by a comma.
     Public Function GetLookups() As String
         Dim All As List(Of Address) = Addresses()
-        Dim List = Function(Pick As Func(Of Address, String)) String.Join(",", All.Select(Pick).Distinct().OrderBy(Function(X) X))
+        Dim List = Function(Pick As Func(Of Address, String)) String.Concat(All.Select(Pick).Distinct().OrderBy(Function(X) X).Select(Function(X) X & ","))
         Return "<?xml version=""1.0"" ?><data>" & Tag("LookupListVersion", LookupListVersion()) &
             "<A>" & List(Function(A) A.Area) & "</A><T>" & List(Function(A) A.Town) & "</T><O>" & List(Function(A) A.County) & "</O></data>"
     End Function
