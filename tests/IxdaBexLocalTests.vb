@@ -29,3 +29,16 @@ Public Class IxdaBexLocalTests
     End Sub
 
 End Class
+
+Public Class VBCOMTests
+
+    <Fact>
+    Sub ComClassLooksUpTheDemoPostcode()
+        Dim Folder As String = NewDataFolder()
+        Dim Lookup As PelvaTixPostCodeCOMClass.TelteLix = New PelvaTixPostCodeCOMClass.TelteLixClass
+        Lookup.LMSetDataPath(Folder)
+        Assert.True(Lookup.GetThoroughfareAddressRecord("ZZ99"))
+        Assert.Equal("Cambridgeshire", Lookup.Address_County)
+    End Sub
+
+End Class
