@@ -37,12 +37,15 @@ Module TestSetup
         Return Dir
     End Function
 
-    ' Runs Action and closes each message box or dialog it opens (as its user would) until it returns.
-    Sub CloseBoxesDuring(ByVal Action As Action)
+    ' Runs Action and answers each message box or dialog it opens, as its user would, until it
+    ' returns: the button named Answer is pressed where there is one, else the box is closed.
+    Sub CloseBoxesDuring(ByVal Action As Action, Optional ByVal Answer As String = "")
         Dim Watcher As New Threading.Timer(
             Sub(State)
                 For Each Box As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
-                    If Box.Modal Then Box.BeginInvoke(New Action(AddressOf Box.Close))
+                    If Not Box.Modal Then Continue For
+                    Dim Button = Box.Controls.OfType(Of Windows.Forms.Button).FirstOrDefault(Function(B) B.Text.Replace("&", "") = Answer)
+                    If Button IsNot Nothing Then Box.BeginInvoke(New Action(AddressOf Button.PerformClick)) Else Box.BeginInvoke(New Action(AddressOf Box.Close))
                 Next
             End Sub, Nothing, 300, 300)
         Try

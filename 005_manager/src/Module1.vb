@@ -16,6 +16,7 @@ Module Module1
 
     Public Para1 As String
     Public Para2 As String
+    Public AllowCredits As Boolean
 
     Public Const EncryptFiles As Boolean = True
 
@@ -114,11 +115,11 @@ ErroDetect:
     End Function
 
     Public Sub LogErrorMessage(Optional ByVal Message As String = "", Optional ByVal AccountID As String = "", Optional ByVal AccountID2 As String = "", Optional ByVal AccountID3 As String = "", Optional ByVal AccountID4 As String = "", Optional ByVal AccountID5 As String = "", Optional ByVal AccountID6 As String = "")
-        LogToFile("Error", AccountID, AccountID2, AccountID3, AccountID4, AccountID5, AccountID6, "", "", "", "", "", 102400000) 'each log only allowed to be 100mb
+        LogToFile("Error", Message, AccountID, AccountID2, AccountID3, AccountID4, AccountID5, AccountID6, "", "", "", "", 102400000) 'each log only allowed to be 100mb
     End Sub
 
     Public Sub LogActivity(Optional ByVal Message As String = "", Optional ByVal AccountID As String = "", Optional ByVal AccountID2 As String = "", Optional ByVal AccountID3 As String = "", Optional ByVal AccountID4 As String = "", Optional ByVal AccountID5 As String = "", Optional ByVal AccountID6 As String = "")
-        LogToFile("Activity", AccountID, AccountID2, AccountID3, AccountID4, AccountID5, AccountID6, "", "", "", "", "", 102400000) 'each log only allowed to be 100mb
+        LogToFile("Activity", Message, AccountID, AccountID2, AccountID3, AccountID4, AccountID5, AccountID6, "", "", "", "", 102400000) 'each log only allowed to be 100mb
     End Sub
 
 

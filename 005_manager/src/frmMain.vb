@@ -118,6 +118,7 @@ Public Class frmMain
             If My.Computer.FileSystem.FileExists("c:\ThisIsAdevMachine.flg") Then SettupDir = "D:\NET Assembly test"
             LastPos = "Set summary"
             GetBrandSettings()
+            Dim NoLicenseFile As Boolean = Not My.Computer.FileSystem.FileExists(SettupDir & "\License.dat")
             setSummary()
             Dim MoreFilesNeeded As Boolean = False
             PhoneNumber = "01632 960000"
@@ -139,7 +140,7 @@ Public Class frmMain
             Text = ApplicationName & " License Manager V" & My.Application.Info.Version.ToString
             LastPos = "License"
             'if the license file does not exist, auto start the add license process
-            If Not My.Computer.FileSystem.FileExists(SettupDir & "\License.dat") Then Command2_Click()
+            If NoLicenseFile Then Command2_Click()
 
         Catch ex As Exception
             MsgBox("Error " & ex.Message & " At position : FormLoad", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.ApplicationModal, ApplicationName)

@@ -162,8 +162,20 @@ Public Class zManager
     End Sub
 
     Public Function UpdateData(ByVal InternetIsAvailable As Boolean, ByVal ProductName As String, ByVal path As String, ByVal ApplyUpdatesInDirectory As Integer) As Boolean
-
-        Return Nothing
+        ' Each UPDATE_*.ZIP in path holds new data files: they replace those in path, then the zip
+        ' is removed so that the update is not offered again.
+        If ApplyUpdatesInDirectory = 0 Then Return False
+        Dim ZipName As String = Dir(path & "\UPDATE_*.ZIP")
+        Do While ZipName <> ""
+            Using Zip As IO.Compression.ZipArchive = IO.Compression.ZipFile.OpenRead(path & "\" & ZipName)
+                For Each Entry As IO.Compression.ZipArchiveEntry In Zip.Entries
+                    If Entry.Name <> "" Then IO.Compression.ZipFileExtensions.ExtractToFile(Entry, path & "\" & Entry.Name, True)
+                Next
+            End Using
+            Kill(path & "\" & ZipName)
+            UpdateData = True
+            ZipName = Dir(path & "\UPDATE_*.ZIP")
+        Loop
     End Function
     Public Function GetLastUpdateFULL(ByVal path As String) As String
         Return GetLastUpdate(path & "\PAF_FULL.dat")

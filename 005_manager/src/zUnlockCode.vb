@@ -245,7 +245,7 @@ Public Class zUnlockCode
         'id = 9 then id = A and so on.
         'So maximum is 9 + 26 = 35
 
-        Dim Res = id
+        Dim Res As Object = id
         If id > 9 Then
             'OK need to do letters
             Res = Chr(id + 55)

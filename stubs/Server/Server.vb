@@ -59,6 +59,10 @@ Public Module Server
             Case "/xmlservice/geturlforprefuredmap.aspx" : Return AddressService.GetUrlforPrefuredMap(Query)
             Case "/xmlservice/xmlaccountinfo.aspx" : Return AddressService.XMLAccountInfo(Query)
             Case "/xmlservice/getlookups.aspx" : Return AddressService.GetLookups()
+            Case "/getdefinitions.aspx" : Return IO.File.ReadAllText(DataFile("Definitions.xml"))
+            ' The licence server: no unlock code is ever given.
+            Case "/xmlservice/getlocalunlockcode.aspx"
+                Return "<?xml version=""1.0"" ?><data><errormessage>No unlock code is available for licence " & Query("COID") & "</errormessage></data>"
         End Select
         Return Nothing
     End Function
