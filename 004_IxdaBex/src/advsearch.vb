@@ -546,9 +546,9 @@ ErrorHandler:
             End If
         End With
         ParentForm.Text = Current_Forms_Caption
-        ' A non-desktop host is hidden after the lookup whether or not it succeeded.
+        ' A non-desktop host is closed after the lookup whether or not it succeeded.
         If ParentFormIsDesktop = False Then
-            ParentForm.Hide()
+            ParentForm.Close()
         End If
 
         ParentForm.Cursor = Cursors.Arrow

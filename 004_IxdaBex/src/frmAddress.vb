@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Address lookup dialog. The code that shows it sets the public fields first, then reads ret and
-''' AddressObj after the form hides itself.
+''' AddressObj after the form closes itself.
 ''' </summary>
 Friend Class frmAddress
     Public DataKey As String
@@ -33,7 +33,7 @@ Friend Class frmAddress
     End Sub
 
     ''' <summary>
-    ''' Fetches the full record for the highlighted line, then hides the form whether or not the
+    ''' Fetches the full record for the highlighted line, then closes the form whether or not the
     ''' fetch worked.
     ''' </summary>
     Public Sub selectaddress()
@@ -86,8 +86,9 @@ Friend Class frmAddress
         End If
 
         Me.Text = oldtitle
-        ' Hiding ends the dialog on success and failure alike. ret tells the caller which it was.
-        Me.Hide()
+        ' Closing ends the dialog on success and failure alike (as Hide does on Windows; under Mono
+        ' Hide leaves the caller's windows disabled). ret tells the caller which it was.
+        Me.Close()
     End Sub
 
 
@@ -97,7 +98,7 @@ Friend Class frmAddress
         With AddressObj
             .ShowAccountAdminPage()
         End With
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -115,12 +116,12 @@ Friend Class frmAddress
         '******************************************************
 
         If Command1.Text = "&Cancel" Then
-            Me.Hide()
+            Me.Close()
         Else
             If AddressList.SelectedIndex > -1 Then
                 Call selectaddress()
             Else
-                Me.Hide()
+                Me.Close()
             End If
         End If
     End Sub
@@ -330,7 +331,7 @@ Friend Class frmAddress
             End If
             If .KeyCode = Keys.Escape Then 'Escape pressed
                 If Frame1.Visible = False Then
-                    Me.Hide()
+                    Me.Close()
                 Else
                     Call Command11_Click()
                 End If
@@ -380,9 +381,9 @@ Friend Class frmAddress
             GotoHelp = 1
             Me.Text = "Opening Help, Please wait...."
 
-            ' Lets the new title paint before the form hides. The caller then reads GotoHelp.
+            ' Lets the new title paint before the form closes. The caller then reads GotoHelp.
             System.Windows.Forms.Application.DoEvents() 'Let form update
-            Me.Hide()
+            Me.Close()
 
         End If
     End Sub
