@@ -31,7 +31,8 @@ Public Class frmAddLicence
         Dim LicenseAll As String
 
         Try
-            Me.Hide()
+            ' Close ends a dialog as Hide does on Windows; under Mono, Hide leaves the main window disabled.
+            Me.Close()
             LoggedIn = False
             URL = "http://admin.addressvendor.example/WebAccountLogin.aspx?do=1&Desktop=1&Reseller=" & GetResellerID()
             AppName = "TelteLix Customer"
@@ -164,7 +165,7 @@ Public Class frmAddLicence
                     'Errors bring shown in 'brac code and unlockcode
                 End If
             End If
-' Reached on cancel, an unidentified account and a declined evaluation. The form was hidden at the
+' Reached on cancel, an unidentified account and a declined evaluation. The form was closed at the
 ' start, so this refreshes and shows the main window instead.
 CERT_END:
             Call Licenses.LoadListBox(frmMain.List1)
@@ -253,7 +254,7 @@ CERT_END:
     ''' </summary>
     Public Sub HineThis()
         On Error Resume Next
-        Me.Hide()
+        Me.Close()
         Licenses.LoadListBox(frmMain.List1)
         frmMain.setSummary()
         frmMain.Show()
@@ -264,7 +265,7 @@ CERT_END:
         On Error Resume Next
         If TryUnlockCode(Trim(Text2.Text)) Then
             'Close Form
-            Me.Hide()
+            Me.Close()
             Licenses.LoadListBox(frmMain.List1)
             frmMain.setSummary()
             frmMain.Show()
