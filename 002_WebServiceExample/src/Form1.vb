@@ -51,9 +51,9 @@ Public Class Form1
 
         WorkLine = ExtractCode(WorkLineX, True, "!")
         ' Stops at the first empty segment or when no "!" remains, so a last segment without a
-        ' trailing "!" is not listed. Every entry gets the same tail.
+        ' trailing "!" is not listed. Every entry gets the same tail after a "!".
         While WorkLine <> ""
-            ItemLine = WorkLine + WorkLine2
+            ItemLine = WorkLine + "!" + WorkLine2
             With ListView1.Items.Add(ItemLine, 0)
                 .SubItems.Add(CleanToDisplay(ItemLine))
             End With
@@ -121,10 +121,10 @@ Public Class Form1
         ConLong = ConLong + "Town:" + ExtractCode(OtherString2, True, "|") + vbCrLf
         ConLong = ConLong + "County:" + ExtractCode(OtherString2, True, "|") + vbCrLf
         ConLong = ConLong + "PostCode:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        ExtractCode(OriginalLine, True, "|")
+        ExtractCode(OtherString2, True, "|")
         ConLong = ConLong + "Country:" + ExtractCode(OtherString2, True, "|") + vbCrLf
         ConLong = ConLong + "DeliveryPointSuffix:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        ExtractCode(OriginalLine, True, "|")
+        ExtractCode(OtherString2, True, "|")
         ConLong = ConLong + "Organisation:" + ExtractCode(OtherString2, True, "|") + vbCrLf
         ConLong = ConLong + "MailSort code:" + ExtractCode(OtherString2, True, "|") + vbCrLf
         ConLong = ConLong + "Spare:" + ExtractCode(OtherString2, True, "|") + vbCrLf
