@@ -39,11 +39,15 @@ Module TestSetup
 
     ' Runs Action and answers each message box or dialog it opens, as its user would, until it
     ' returns: the button named Answer is pressed where there is one, else the box is closed.
-    Sub CloseBoxesDuring(ByVal Action As Action, Optional ByVal Answer As String = "")
+    ' Returns the texts of the message boxes (Mono's message box keeps it in msgbox_text).
+    Function CloseBoxesDuring(ByVal Action As Action, Optional ByVal Answer As String = "") As List(Of String)
+        Dim Texts As New List(Of String)
         Dim Watcher As New Threading.Timer(
             Sub(State)
                 For Each Box As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
                     If Not Box.Modal Then Continue For
+                    Dim TextField = Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                    If TextField IsNot Nothing Then Texts.Add(CStr(TextField.GetValue(Box)))
                     Dim Button = Box.Controls.OfType(Of Windows.Forms.Button).FirstOrDefault(Function(B) B.Text.Replace("&", "") = Answer)
                     If Button IsNot Nothing Then Box.BeginInvoke(New Action(AddressOf Button.PerformClick)) Else Box.BeginInvoke(New Action(AddressOf Box.Close))
                 Next
@@ -53,7 +57,8 @@ Module TestSetup
         Finally
             Watcher.Dispose()
         End Try
-    End Sub
+        Return Texts
+    End Function
 
     ' The stand-in server, started once on a free port.
     Private ServerPort As Integer

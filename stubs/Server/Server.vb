@@ -59,6 +59,8 @@ Public Module Server
             Case "/xmlservice/geturlforprefuredmap.aspx" : Return AddressService.GetUrlforPrefuredMap(Query)
             Case "/xmlservice/xmlaccountinfo.aspx" : Return AddressService.XMLAccountInfo(Query)
             Case "/xmlservice/getlookups.aspx" : Return AddressService.GetLookups()
+            Case "/webservicecustomerportal.asmx"
+                Return Portal.Answer(New IO.StreamReader(Request.InputStream).ReadToEnd())
             Case "/getdefinitions.aspx" : Return IO.File.ReadAllText(DataFile("Definitions.xml"))
             ' The licence server: no unlock code is ever given.
             Case "/xmlservice/getlocalunlockcode.aspx"
