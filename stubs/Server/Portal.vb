@@ -52,8 +52,7 @@ Public Module Portal
                 Out("PriceDescToCustomer", Description)
                 Out("PriceDescToReseller", Description & ", less " & Commission * 100 & "% commission")
             Case Name.StartsWith("GetPriceForWeb")
-                Dim Number As Integer = 0
-                Out("PricesXML", String.Join(vbCrLf, Prices("webpack").Where(Function(R) R(1) = Kind).Select(Function(R) String.Format("{0}: {1} {2} address web credits for {3}", Threading.Interlocked.Increment(Number), R(2), Kind, R(3)))))
+                Out("PricesXML", String.Join(vbCrLf, Prices("webpack").Where(Function(R) R(1) = Kind).Select(Function(R, I) String.Format("{0}: {1} {2} address web credits for {3}", I + 1, R(2), Kind, R(3)))))
             Case Name.StartsWith("Purchase")
                 Dim Payment As Double = 0, Summary As String = ""
                 If Ok Then
