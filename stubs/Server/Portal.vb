@@ -23,7 +23,7 @@ Public Module Portal
         Dim Operation As XElement = XDocument.Parse(Request).Root.Element(Soap + "Body").Elements().First()
         Dim Name As String = Operation.Name.LocalName
         Dim Arg = Function(Field As String) CStr(Operation.Element(Tempuri + Field))
-        Dim Kind As String = If(Name.Contains("Full"), "Full", If(Name.Contains("Thoroughfare"), "Thoroughfare", "PostZon"))
+        Dim Kind As String = If(Name.Contains("Full") OrElse Name.Contains("InternalCredit"), "Full", If(Name.Contains("Thoroughfare"), "Thoroughfare", "PostZon"))
         Dim Commission As Double = Amount(Prices("commission")(0)(1)) / 100
         Dim Outputs As New List(Of XElement)
         Dim Out = Sub(Field As String, Value As Object) Outputs.Add(New XElement(Tempuri + Field, Value))
