@@ -22,6 +22,9 @@ Public Class WebServiceExampleTests
         Click(Main, "ListView1_DoubleClick")
         Assert.Contains("Company:Acme Ltd" & vbCrLf & "Line1:5 Victoria Road" & vbCrLf & "Line2:The East Side" & vbCrLf, Main.TxtAddress.Text)
         Assert.Contains("PostCode:PE13 2RN" & vbCrLf & "Country:England" & vbCrLf & "DeliveryPointSuffix:1A" & vbCrLf & "Organisation:Wisbech Town Council" & vbCrLf & "MailSort code:51252", Main.TxtAddress.Text)
+        Main.InpData.Text = "}no opening field"
+        Click(Main, "Button1_Click")
+        Assert.Equal(0, Main.ListView1.Items.Count)
         Main.Close()
     End Sub
 

@@ -42,10 +42,11 @@ Public Class Form1
         Dim posn As Long
         WorkLine = InpData.Text
         posn = InStr(WorkLine, "}")
+        If posn < 2 Then Exit Sub
         WorkLine2 = WorkLine.SubString(posn)
 
-        ' Needs a "}" after the first character, which is skipped. Example: "{A!B!}rest" gives
-        ' posn 6, WorkLineX "A!B!" and WorkLine2 "rest".
+        ' Needs a "}" after the first character, which is skipped; else nothing is listed. Example:
+        ' "{A!B!}rest" gives posn 6, WorkLineX "A!B!" and WorkLine2 "rest".
         WorkLineX = WorkLine.Substring(1, posn - 2)
 
 

@@ -32,6 +32,8 @@ Public Class LoadCombodata
             ' file as well.
             Reader = New StreamReader(ResponseStream, System.Text.Encoding.ASCII)
             ResponseString = Reader.ReadToEnd()
+            Reader.Close()
+            Response.Close()
             ' False overwrites the cache rather than appending to it.
             My.Computer.FileSystem.WriteAllText(LookupListFile, ResponseString, False)
         Else
@@ -48,6 +50,9 @@ Public Class LoadCombodata
 
     Public Sub loadCombo(ByVal TownCombo As ComboBox, ByVal CountryCombo As ComboBox, ByVal PostCodeCombo As ComboBox)
 
+        TownCombo.DataSource = Nothing
+        CountryCombo.DataSource = Nothing
+        PostCodeCombo.DataSource = Nothing
         TownCombo.Items.Clear()
         CountryCombo.Items.Clear()
         PostCodeCombo.Items.Clear()

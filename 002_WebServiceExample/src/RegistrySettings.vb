@@ -3,18 +3,20 @@ Public Class RegistrySettings
 
     Public Sub Load()
 
-        ' Open the registry key before retrieving settings.
-        Dim regkey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\TelteLix\Settings")
+        ' Open the registry key, read-only, before retrieving settings.
+        Using regkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\TelteLix\Settings")
 
-        ' A missing value reads as an empty string; CreateSubKey creates the key when absent.
-        DataKey = regkey.GetValue("DataKey", "")
+            ' A missing key or value reads as an empty string.
+            DataKey = If(regkey Is Nothing, "", regkey.GetValue("DataKey", ""))
+        End Using
 
     End Sub
 
     Public Sub Save()
 
-        Dim regkey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\TelteLix\Settings")
-        regkey.SetValue("DataKey", DataKey)
+        Using regkey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\TelteLix\Settings")
+            regkey.SetValue("DataKey", DataKey)
+        End Using
 
     End Sub
 
