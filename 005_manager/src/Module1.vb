@@ -90,7 +90,7 @@ ErroDetect:
         Retry += 1
         WaitFor((Waittime / 1000))
         Waittime = Waittime + Waittime
-        If (Retry < MaxRetry) Then GoTo RetryOnError Else Resume KeepOnGoing
+        If (Retry < MaxRetry) Then Resume RetryOnError Else Resume KeepOnGoing
     End Function
 
     Public Function ExtractCode(ByRef Desc As String, Optional ByVal ConsumeCode As Integer = 0, Optional ByVal SepChar As String = ",") As String
@@ -161,6 +161,7 @@ ErroDetect:
             If My.Computer.FileSystem.FileExists(Filename) Then
                 FileGetALLText = My.Computer.FileSystem.ReadAllText(Filename)
             Else
+                If WaitforFileToExist = 0 Then Exit Function
                 'most likely in backup jobs when a persons file has just been downloaded or created - usually appears within 7 seconds
                 Dim Retry As Integer = 0
                 Do Until My.Computer.FileSystem.FileExists(Filename) Or Retry > 300
@@ -197,6 +198,7 @@ ErroDetect:
             Dim sr As System.IO.StreamReader = New IO.StreamReader(st)
 
             s = sr.ReadToEnd
+            wRes.Close()
             GetDataFromHTTPRequest = s
         Catch ex As Exception
 
@@ -283,7 +285,7 @@ ErroDetect:
         Retry += 1
         WaitFor((Waittime / 1000))
         Waittime = Waittime + Waittime
-        If (Retry < MaxRetry) Then GoTo RetryOnError Else Resume KeepOnGoing
+        If (Retry < MaxRetry) Then Resume RetryOnError Else Resume KeepOnGoing
     End Function
 
     Public Function unScrableData(ByVal Desc As String) As String

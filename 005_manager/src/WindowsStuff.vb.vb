@@ -2,12 +2,12 @@ Imports Microsoft.VisualBasic.Compatibility.VB6
 
 Module WindowsStuff
 #Region "Windows dll locations"
-    Public Declare Function GetDesktopWindow Lib "user32" () As Long
-    Public Declare Function GetWindow Lib "user32" (ByVal hwnd As Long, ByVal wCmd As Long) As Long
-    Public Declare Function GetWindowText Lib "user32" Alias "GetWindowTextA" (ByVal hwnd As Long, ByVal lpString As Object, ByVal cch As Long) As Long
-    Public Declare Function IsWindowVisible Lib "user32" (ByVal hwnd As Long) As Long
-    Public Declare Function GetParent Lib "user32" (ByVal hwnd As Long) As Long
-    Private Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hwnd As Long, ByVal nIndex As Long) As Long
+    Public Declare Function GetDesktopWindow Lib "user32" () As Integer
+    Public Declare Function GetWindow Lib "user32" (ByVal hwnd As Integer, ByVal wCmd As Integer) As Integer
+    Public Declare Function GetWindowText Lib "user32" Alias "GetWindowTextA" (ByVal hwnd As Integer, ByVal lpString As String, ByVal cch As Integer) As Integer
+    Public Declare Function IsWindowVisible Lib "user32" (ByVal hwnd As Integer) As Integer
+    Public Declare Function GetParent Lib "user32" (ByVal hwnd As Integer) As Integer
+    Private Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer) As Integer
 #End Region
 
     Private Const GW_CHILD = 5
@@ -30,7 +30,7 @@ Module WindowsStuff
 
 
             Dim WinTextLen As Integer
-            WinTextLen = GetWindowText(hwnd, strWinText, 249)
+            WinTextLen = GetWindowText(hwnd, strWinText.Value, 249)
             Dim Tst As String
             Tst = strWinText.ToString
             If UCase(Left(Tst, Len(Title))) = UCase(Title) Then
@@ -69,7 +69,7 @@ ExitLoop:
                     lResult = Not CBool(dwStyle And WS_EX_TOOLWINDOW) And styleOwnerNone Or dwStyle And WS_EX_APPWINDOW And Not styleOwnerNone
                     If lResult Then
 
-                        WinTextLen = GetWindowText(hwnd, strWinText, 249)
+                        WinTextLen = GetWindowText(hwnd, strWinText.Value, 249)
                         Dim Tst As String
                         Tst = strWinText.ToString
                         WinText = StripHidden(Tst)
