@@ -40,13 +40,40 @@ Public Class IxdaBexInternetTests
         Dim Lookup = InternetLookup("W123")
         Assert.True(Lookup.GetFullAddressToListAdv("", "", "Victoria", "Wisbech", "", "PE"))
         Dim ID As String = "", LineType As String = ""
-        Assert.Equal("3 addresses found", Lookup.GetFullAddressLineForSelectionAdv(ID, LineType))
         Assert.Equal("Victoria Road, Wisbech PE13 2RN", Lookup.GetFullAddressLineForSelectionAdv(ID, LineType))
         Assert.Equal("h", LineType)
         Assert.Equal(" 1", Lookup.GetFullAddressLineForSelectionAdv(ID, LineType))
         Assert.Equal("l", LineType)
         Assert.True(Lookup.GetFullAddressRecordByAddressID(ID))
         Assert.Equal("1 Victoria Road", Lookup.Address_Line1)
+    End Sub
+
+    ' The advanced dialogue as SearchForFullAddressWithDialogueAdv builds it, driven through its
+    ' controls' own events.
+    <Fact>
+    Sub AdvancedDialogueListsEveryAddressAndChecksItsFields()
+        Dim Dialog As Object = Activator.CreateInstance(GetType(IxdaBex.IxdaBex).Assembly.GetType("IxdaBex.frmAddress"), True)
+        Dialog.AddressObj = InternetLookup("W123")
+        Dialog.path = NewDataFolder()
+        Dialog.Show()
+        Dialog.AdvSearchShow()
+        Const Hidden = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim Control = Function(Name As String) CType(Dialog.GetType().GetProperty(Name, Hidden).GetValue(Dialog), Windows.Forms.Control)
+        Dim Raise = Sub(Name As String, EventName As String, Args As EventArgs) GetType(Windows.Forms.Control).GetMethod("On" & EventName, Hidden).Invoke(Control(Name), {Args})
+        Control("Lines2").Text = "Victoria"
+        Control("InpTownComb").Text = "Wisbech"
+        Raise("ADVSearchFindButton", "Click", EventArgs.Empty)
+        Assert.Equal({"Victoria Road, Wisbech PE13 2RN", " 1", " 3", " Acme Ltd 5"}, CType(Control("AddressList"), Windows.Forms.ListBox).Items.Cast(Of String)())
+
+        ' A key in the house box updates the criteria; a town not in the lookup list is refused.
+        Control("Lines1").Text = "5"
+        Raise("Lines1", "KeyUp", New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.D5))
+        Assert.Contains("Building Name/No='5'", Control("CriteriaLabel").Text)
+        Control("InpTownComb").Text = "Nowhere"
+        Dim Validating As New ComponentModel.CancelEventArgs
+        Raise("InpTownComb", "Validating", Validating)
+        Assert.True(Validating.Cancel)
+        Dialog.Close()
     End Sub
 
     <Fact>

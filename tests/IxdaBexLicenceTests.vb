@@ -7,6 +7,10 @@ Public Class IxdaBexLicenceTests
         Assert.Equal("20261015", Lookup.LMGetLastUpdateDate("T"))
         Assert.Equal("20260920", Lookup.LMGetLastUpdateDate("Z"))
         Assert.Contains("Last updated:01 Nov 2026", Lookup.LMGetLicienseInfo())
+
+        Dim SundryVars As Object = GetType(IxdaBex.IxdaBex).Assembly.GetType("IxdaBex.Globals").GetField("SundryVars").GetValue(Nothing)
+        SundryVars.SetData_UpdateDate("20270101", "20270202", "20270303")
+        Assert.Equal({"20270101", "20270202", "20270303"}, {SundryVars.GetDataAge("F"), SundryVars.GetDataAge("T"), SundryVars.GetDataAge("Z")})
     End Sub
 
     <Fact>

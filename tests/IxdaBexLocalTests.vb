@@ -13,6 +13,14 @@ Public Class IxdaBexLocalTests
         Assert.True(Lookup.GetFullAddressRecord(1))
         Assert.Equal("3 Victoria Rd", Lookup.Address_Line1)
         Assert.Equal("Demo Data Company", Lookup.Address_Organisation)
+
+        ' A new list is numbered from its own first line.
+        Assert.True(Lookup.GetFullAddressToList("ZZ99"))
+        For Line As Integer = 1 To 3
+            Lookup.GetFullAddressLineForSelection()
+        Next
+        Assert.True(Lookup.GetFullAddressRecord(2))
+        Assert.Equal("5 Victoria Rd", Lookup.Address_Line1)
     End Sub
 
     <Fact>
@@ -26,6 +34,16 @@ Public Class IxdaBexLocalTests
         Assert.Equal("PE932RN", Lookup.FormatPostCode("PE(32RN"))
         Assert.Equal("PE1 2RN", Lookup.FormatPostCode("PE!2RN"))
         Assert.Equal("ZZ99", Lookup.FormatPostCode("ZZ99"))
+    End Sub
+
+    ' A list search's "postcode,house" input: which part is the postcode.
+    <Fact>
+    Sub PostcodeIsToldFromHouse()
+        Dim AppearsToBe = Function(Text As String) CBool(GetType(IxdaBex.IxdaBex).Assembly.GetType("IxdaBex.Globals").GetMethod("DoesItAppearToBeAPostcode").Invoke(Nothing, {Text}))
+        Assert.True(AppearsToBe("PE13 2RN"))
+        Assert.True(AppearsToBe("M1 1AE"))
+        Assert.False(AppearsToBe("12"))
+        Assert.False(AppearsToBe("Acme"))
     End Sub
 
 End Class

@@ -114,7 +114,7 @@ ErrorLogged:
         Waittill = Waittill * 2
         If TimesTried < 300 Then
 
-            GoTo Again
+            Resume Again
         End If
         Resume ExitFunction
 ExitFunction:
@@ -210,6 +210,7 @@ ExitFunction:
 
             Dim reader As New System.IO.StreamReader(ip)
             Dim str As String = (reader.ReadToEnd)
+            resp.Close()
             str = str.Replace("&amp;", "&")
 
             result = str
@@ -257,7 +258,7 @@ ErrorLogged:
         Waittill = Waittill * 2
         If TimesTried < 300 Then
 
-            GoTo Again
+            Resume Again
         End If
         Resume ExitFunction
 ExitFunction:
@@ -703,6 +704,7 @@ ExitFunction:
             Exit Function
         End If
         If Mid(Text, 2, 1) >= "0" And Mid(Text, 2, 1) <= "9" Then
+            DoesItAppearToBeAPostcode = True
             Exit Function
         End If
         If Mid(Text, 3, 1) >= "0" And Mid(Text, 3, 1) <= "9" Then

@@ -622,6 +622,7 @@ ErrorHandler:
             .TopMost = True
             .ShowDialog()
             SearchForFullAddressWithDialogue = .ret
+            .Dispose()
         End With
 ExitHere:
         AddressForm = Nothing
@@ -658,6 +659,7 @@ ErrorHandler:
                 DisplayWebPage("http://www.addresshelp.example/Software/AdvancedSearch.htm")
             End If
             SearchForFullAddressWithDialogueAdv = .ret
+            .Dispose()
         End With
 ExitHere:
         AddressForm = Nothing
@@ -875,6 +877,7 @@ ErrorHandler:
                 Dim Premise As String
                 Dim AddressLine As String
                 Dim IncludeRecord As Integer
+                Dim PremiseNo As Long
                 StreetPart = GetFirstWords(StreetPart, "|", 5)
                 StreetPart = Replace(StreetPart, "|", " ")
                 StreetPart = Replace(StreetPart, "   ", " ")
@@ -883,6 +886,7 @@ ErrorHandler:
                 Premise = ExtractCode(Premises, True, "!")
                 On Error Resume Next
                 Do While Premise <> ""
+                    PremiseNo = PremiseNo + 1
                     AddressLine = Trim(Replace(Premise, "|", " ") & " " & StreetPart)
                     TempStr = ExtractLastWord(AddressLine, " ")
                     AddressLine = Left(AddressLine, Len(AddressLine) - Len(TempStr))
@@ -914,7 +918,7 @@ ErrorHandler:
                     End If
                     If IncludeRecord <> 0 Then
                         AddressLinesXML &= "  <record>" & vbCrLf
-                        AddressLinesXML = AddressLinesXML & "    <id>" & Postcode & "_" & CStr(RecordCount + 1) & "_F</id>" & vbCrLf
+                        AddressLinesXML = AddressLinesXML & "    <id>" & Postcode & "_" & CStr(PremiseNo) & "_F</id>" & vbCrLf
                         AddressLinesXML = AddressLinesXML & "    <line>" & AddressLine
                         AddressLinesXML &= "    </line>" & vbCrLf
                         AddressLinesXML &= "  </record>" & vbCrLf
@@ -943,8 +947,8 @@ ErrorHandler:
             RecordCount = CLng(GetBetweenTags("<recordcount>", XML, "</recordcount>", False, "0"))
             AddressLinesXML = GetBetweenTags("<addressdata>", XML, "</addressdata>", False, "")
         End If
-        ListOfLineIDsIndex = 0
 CheckConfirm:
+        ListOfLineIDsIndex = 0
         If General_confirm Then
             GetFullAddressToList = True
             If DataPath_ <> "" Then
@@ -1179,9 +1183,10 @@ ErrorHandler:
                     XML = XML & "<errormessage>" & General_errormessage & "</errormessage>" & vbCrLf
                     If HomePostCode_ <> "" Then
                         Dim Dist As New zDistance
-                        GetPostcodeLongLat(HomeLat, HomeLong, UCase(FormatPostCode(HomePostCode_)))
-                        Dim DistanceKm As Long = CLng(Dist.distance(Reader("PZ_Lat"), Reader("PZ_Long"), HomeLat, HomeLong, "K"))
-                        XML = XML & "<pz_geodistancetohomepostcode>" & CStr(DistanceKm) & "</pz_geodistancetohomepostcode>" & vbCrLf
+                        If GetPostcodeLongLat(HomeLat, HomeLong, UCase(FormatPostCode(HomePostCode_))) Then
+                            Dim DistanceKm As Long = CLng(Dist.distance(Reader("PZ_Lat"), Reader("PZ_Long"), HomeLat, HomeLong, "K"))
+                            XML = XML & "<pz_geodistancetohomepostcode>" & CStr(DistanceKm) & "</pz_geodistancetohomepostcode>" & vbCrLf
+                        End If
                         Dist = Nothing
                     End If
                 End If
@@ -1245,8 +1250,8 @@ ErrorHandler:
         Dim Dist As New zDistance
         Dim SearchRange As Double = 0.091
         Dim SQL As String = "SELECT PAF_PostZon.* FROM PAF_PostZon WHERE ("
-        SQL = SQL & "((PZ_Long)>" & CStr(TargetLongitude - SearchRange) & ") and ((PZ_Long)<" & CStr(TargetLongitude + SearchRange) & ") and "
-        SQL = SQL & "((PZ_Lat)>" & CStr(TargetLatitude - SearchRange) & ") and ((PZ_Lat)<" & CStr(TargetLatitude + SearchRange) & ")"
+        SQL = SQL & "((PZ_Long)>" & (TargetLongitude - SearchRange).ToString(Globalization.CultureInfo.InvariantCulture) & ") and ((PZ_Long)<" & (TargetLongitude + SearchRange).ToString(Globalization.CultureInfo.InvariantCulture) & ") and "
+        SQL = SQL & "((PZ_Lat)>" & (TargetLatitude - SearchRange).ToString(Globalization.CultureInfo.InvariantCulture) & ") and ((PZ_Lat)<" & (TargetLatitude + SearchRange).ToString(Globalization.CultureInfo.InvariantCulture) & ")"
         SQL &= ");"
         Dim Conn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataPath_ & "\PAF_POSTZON.dat;Jet OLEDB:Database Password=YOUR_DB_PASSWORD")
         Conn.Open()
@@ -1302,22 +1307,22 @@ ErrorHandler:
         Dim URL As String = ServerURL & "/xmlservice/SearchForAddressAdv.aspx"
         URL = URL & "?datakey=" & DataKey_ & "&COM2=1"
         If company <> "" Then
-            URL = URL & "&company=" & company
+            URL = URL & "&company=" & Uri.EscapeDataString(company)
         End If
         If house <> "" Then
-            URL = URL & "&house=" & house
+            URL = URL & "&house=" & Uri.EscapeDataString(house)
         End If
         If street <> "" Then
-            URL = URL & "&street=" & street
+            URL = URL & "&street=" & Uri.EscapeDataString(street)
         End If
         If town <> "" Then
-            URL = URL & "&town=" & town
+            URL = URL & "&town=" & Uri.EscapeDataString(town)
         End If
         If county <> "" Then
-            URL = URL & "&county=" & county
+            URL = URL & "&county=" & Uri.EscapeDataString(county)
         End If
         If postcodearea <> "" Then
-            URL = URL & "&postcodearea=" & postcodearea
+            URL = URL & "&postcodearea=" & Uri.EscapeDataString(postcodearea)
         End If
         If UCase(Left(DataKey_, 1)) = "I" Then
             URL = URL & "&username=" & My.Computer.Name

@@ -166,6 +166,8 @@ Friend Class ZSundryVars
     Public Sub SetData_UpdateDate(ByVal Data_Latest_UpdateDate_F_ As Object, ByVal Data_Latest_UpdateDate_T_ As Object, ByVal Data_Latest_UpdateDate_Z_ As Object)
 
         load(True)
+        Data_UpdateDate_F = Data_Latest_UpdateDate_F_
+        Data_UpdateDate_T = Data_Latest_UpdateDate_T_
         Data_UpdateDate_Z = Data_Latest_UpdateDate_Z_
         save()
     End Sub

@@ -120,7 +120,6 @@ Friend Class AdvSearch
                     String1 = .GetFullAddressLineForSelectionAdv(String2, String3)
                     'at worst it will return an empty string so always read once
                     '99 results limit
-                    String1 = .GetFullAddressLineForSelectionAdv(String2, String3)
                     TempResults = 0
                     If .RecordCount < 99 Then TempResults = -1
                     ' The address object signals the end of the results with an empty line.
@@ -161,6 +160,10 @@ OnExit:
             QueryInProgress = 0
         Catch excp As Exception
             MsgBox("Error opening TelteLix Lookup software " & excp.Message & " At position : Find", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxSetForeground, "TelteLix .NET assembly")
+            ParentForm.Text = Current_Forms_Caption
+            ParentForm.Cursor = Cursors.Arrow
+            QueryInProgress = 0
+            Return False
         End Try
         Return True
     End Function

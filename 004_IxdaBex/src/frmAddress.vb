@@ -240,6 +240,8 @@ Friend Class frmAddress
 
         Catch ex As Exception
             MsgBox("Error opening TelteLix Lookup software " & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal + MsgBoxStyle.MsgBoxSetForeground, "TelteLix .NET assembly")
+            Me.Cursor = Cursors.Arrow
+            Command2.Text = "&Find"
 
         End Try
     End Sub

@@ -586,6 +586,8 @@ Public Class ZSundryVars
     Public Sub SetData_UpdateDate(ByVal Data_Latest_UpdateDate_F_, ByVal Data_Latest_UpdateDate_T_, ByVal Data_Latest_UpdateDate_Z_)
         load(True)
 
+        Data_UpdateDate_F = Data_Latest_UpdateDate_F_
+        Data_UpdateDate_T = Data_Latest_UpdateDate_T_
         Data_UpdateDate_Z = Data_Latest_UpdateDate_Z_
 
         save()

@@ -130,7 +130,7 @@ Public Module AddressService
         Dim Found As List(Of Address) = Addresses().Where(Function(A) Has(A.Organisation, Query("company")) AndAlso
             Has(A.Premise, Query("house")) AndAlso Has(A.Street, Query("street")) AndAlso Has(A.Town, Query("town")) AndAlso
             Has(A.County, Query("county")) AndAlso (Query("postcodearea") = "" OrElse A.Area = UCase(Query("postcodearea")))).ToList()
-        Dim Records As String = "<h>" & Found.Count & " addresses found</h>"
+        Dim Records As String = ""
         For Each Group In Found.GroupBy(Function(A) A.Street & ", " & A.Town & " " & A.Postcode)
             Records &= "<h>" & Group.Key & "</h>"
             For Each A As Address In Group
