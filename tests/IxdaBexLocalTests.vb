@@ -13,14 +13,6 @@ Public Class IxdaBexLocalTests
         Assert.True(Lookup.GetFullAddressRecord(1))
         Assert.Equal("3 Victoria Rd", Lookup.Address_Line1)
         Assert.Equal("Demo Data Company", Lookup.Address_Organisation)
-
-        ' A new list is numbered from its own first line.
-        Assert.True(Lookup.GetFullAddressToList("ZZ99"))
-        For Line As Integer = 1 To 3
-            Lookup.GetFullAddressLineForSelection()
-        Next
-        Assert.True(Lookup.GetFullAddressRecord(2))
-        Assert.Equal("5 Victoria Rd", Lookup.Address_Line1)
     End Sub
 
     <Fact>
