@@ -36,14 +36,12 @@ Public Class Form1
     End Sub
 
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBuyMore.Click
+    Private Sub ButtonBuyMore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBuyMore.Click
         TelteLixLookup.ShowAccountAdminPage()
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        ' Adding two MsgBoxStyle values gives an Integer, so CType converts the result back to the
-        ' enum.
-        If MsgBox("Open a new account on-line?", CType((MsgBoxStyle.Information + MsgBoxStyle.YesNo), MsgBoxStyle), "TelteLix Lookup") = MsgBoxResult.Yes Then
+        If MsgBox("Open a new account on-line?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "TelteLix Lookup") = MsgBoxResult.Yes Then
             MsgBox("After your account has been opened, you will be sent the Data Keys by e-mail.   Please enter it into this software to enable 'TelteLix Lookup'", MsgBoxStyle.Information, "TelteLix Lookup")
             TelteLixLookup.OpenAnAccountAndLinkToResellerForWebAndInternalUse
         End If
@@ -201,10 +199,9 @@ Public Class Form1
         If LastDataPath <> "" Then
             MsgBox("Advanced Search does not work with local data!")
         Else
-            Dim cReportPath As String = CurDir()
             ' An empty first argument means the postcode box is not used here; the dialogue
             ' collects the search itself.
-            If TelteLixLookup.SearchForFullAddressWithDialogueAdv("", "Get address using simple call to COM Object", cReportPath, True, True, True) = True Then
+            If TelteLixLookup.SearchForFullAddressWithDialogueAdv("", "Get address using simple call to COM Object", CurDir(), True, True, True) = True Then
                 MsgBox(GetReturnedAddressDataToText(), MsgBoxStyle.Information, "TelteLix Lookup")
             End If
         End If
