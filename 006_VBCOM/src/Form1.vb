@@ -35,7 +35,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBuyMore.Click
+    Private Sub ButtonBuyMore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBuyMore.Click
         TelteLixLookup.ShowAccountAdminPage()
     End Sub
 
@@ -182,7 +182,6 @@ Public Class Form1
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim DataStore As String
-        Dim CurrentDir As String
 
         TelteLixLookup.SetDataKey(txtDataKey.Text)
 
@@ -196,9 +195,7 @@ Public Class Form1
         End If
 
         ' The process's current directory is passed as the directory argument.
-        CurrentDir = CurDir()
-
-        If TelteLixLookup.SearchForFullAddressWithDialogueAdv("", "Get address using simple call to COM Object", CurrentDir, True, True, True) Then
+        If TelteLixLookup.SearchForFullAddressWithDialogueAdv("", "Get address using simple call to COM Object", CurDir(), True, True, True) Then
             MsgBox(GetReturnedAddressDataToText(), vbInformation, "TelteLix Lookup")
         End If
     End Sub
@@ -260,8 +257,6 @@ Public Class Form1
     End Sub
 
     Private Sub ListBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.DoubleClick
-        Dim result As Boolean
-
         ' The list and cancel button are hidden before the record call, whether or not it
         ' succeeds.
         ListBox1.Visible = False
@@ -269,9 +264,7 @@ Public Class Form1
 
         ' The list position is passed back as the record index, so the list must not be sorted or
         ' filtered.
-        result = TelteLixLookup.GetFullAddressRecord(ListBox1.SelectedIndex)
-
-        If result Then
+        If TelteLixLookup.GetFullAddressRecord(ListBox1.SelectedIndex) Then
             MsgBox(GetReturnedAddressDataToText(), vbInformation, "TelteLix Lookup")
         Else
             MsgBox(TelteLixLookup.General_credits_display_text & vbCrLf & TelteLixLookup.General_errormessage, vbCritical, "TelteLix Lookup")
@@ -297,7 +290,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button8_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         TelteLixLookup.DisplayWebPage("http://www.teltelix.com/faq-test-postcodes.htm")
     End Sub
 End Class

@@ -20,22 +20,22 @@ Public Class frmlocal
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim ll As String
-        ll = GetSetting("SimplyLookup", "Example", "DataPATH", "")
+        Dim DataPATH As String
+        DataPATH = GetSetting("SimplyLookup", "Example", "DataPATH", "")
         ' Uses the saved path, not the text box, so unsaved edits are ignored. A blank setting
         ' leaves the component's current path unchanged.
-        If ll <> "" Then
-            Form1.TelteLixLookup.LMSetDataPath(ll)
+        If DataPATH <> "" Then
+            Form1.TelteLixLookup.LMSetDataPath(DataPATH)
         End If
         MsgBox(Form1.TelteLixLookup.LMGetLicienseInfo)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim ll As String
-        ll = GetSetting("SimplyLookup", "Example", "DataPATH", "")
+        Dim DataPATH As String
+        DataPATH = GetSetting("SimplyLookup", "Example", "DataPATH", "")
         ' Same rule as the licence button: only a saved, non-blank path is applied.
-        If ll <> "" Then
-            Form1.TelteLixLookup.LMSetDataPath(ll)
+        If DataPATH <> "" Then
+            Form1.TelteLixLookup.LMSetDataPath(DataPATH)
         End If
 
         MsgBox("Full:" & Form1.TelteLixLookup.LMGetLastUpdateDate("F"))
