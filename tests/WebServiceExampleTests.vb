@@ -50,7 +50,7 @@ Public Class WebServiceExampleTests
     <Fact>
     Sub InternalCreditPurchaseIsPricedAsFullAddressCredits()
         Dim Dialog As New frmBuyInternalCredits With {.ResellerAccountID = 7, .ResellerAccountPassword = "secret", .CustomerAccountID = 99}
-        Dialog.InpNumberOfUsers.Text = "1000"
+        Dialog.InpNumberOfCredits.Text = "1000"
         Click(Dialog, "Button1_Click")
         Assert.StartsWith("Payment to us:40.00", Dialog.InpResult.Text)
         Assert.Contains("1000 Full address credits, unpaid: 40.00 to pay", Dialog.InpResult.Text)

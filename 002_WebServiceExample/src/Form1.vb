@@ -36,30 +36,30 @@ Public Class Form1
         ListView1.Items.Clear()
 
         Dim WorkLine As String
-        Dim WorkLine2 As String
-        Dim WorkLineX As String
+        Dim SharedFields As String
+        Dim PremiseList As String
         Dim ItemLine As String
         Dim posn As Long
         WorkLine = InpData.Text
         posn = InStr(WorkLine, "}")
         If posn < 2 Then Exit Sub
-        WorkLine2 = WorkLine.SubString(posn)
+        SharedFields = WorkLine.SubString(posn)
 
         ' Needs a "}" after the first character, which is skipped; else nothing is listed. Example:
-        ' "{A!B!}rest" gives posn 6, WorkLineX "A!B!" and WorkLine2 "rest".
-        WorkLineX = WorkLine.Substring(1, posn - 2)
+        ' "{A!B!}rest" gives posn 6, PremiseList "A!B!" and SharedFields "rest".
+        PremiseList = WorkLine.Substring(1, posn - 2)
 
 
-        WorkLine = ExtractCode(WorkLineX, True, "!")
+        WorkLine = ExtractCode(PremiseList, True, "!")
         ' Stops at the first empty segment or when no "!" remains, so a last segment without a
         ' trailing "!" is not listed. Every entry gets the same tail after a "!".
         While WorkLine <> ""
-            ItemLine = WorkLine + "!" + WorkLine2
+            ItemLine = WorkLine + "!" + SharedFields
             With ListView1.Items.Add(ItemLine, 0)
                 .SubItems.Add(CleanToDisplay(ItemLine))
             End With
 
-            WorkLine = ExtractCode(WorkLineX, True, "!")
+            WorkLine = ExtractCode(PremiseList, True, "!")
         End While
 
         TabControl1.SelectedIndex = 1
@@ -102,34 +102,34 @@ Public Class Form1
 
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         Dim OriginalLine As String
-        Dim OtherString1 As String
-        Dim OtherString2 As String
-        Dim ConLong As String
+        Dim PremiseFields As String
+        Dim SharedFields As String
+        Dim AddressText As String
 
         ' Needs a selected item; column 0 holds the full line.
         OriginalLine = ListView1.Items(ListView1.SelectedItems(0).Index).SubItems(0).Text
-        OtherString2 = ""
+        SharedFields = ""
         ' The added "|" ends the last field so ExtractCode still returns it.
-        OtherString1 = ExtractCode(OriginalLine, True, "!") + "|"
-        OtherString2 = OriginalLine + "|"
+        PremiseFields = ExtractCode(OriginalLine, True, "!") + "|"
+        SharedFields = OriginalLine + "|"
 
         TabControl1.SelectedIndex = 2
         'Extract Without using array.
-        ConLong = "Company:" + ExtractCode(OtherString1, True, "|") + vbCrLf
-        ConLong = ConLong + "Line1:" + ExtractCode(OtherString1, True, "|") + vbCrLf
-        ConLong = ConLong + "Line2:" + ExtractCode(OtherString1, True, "|") + vbCrLf
-        ConLong = ConLong + "Line3:" + ExtractCode(OtherString1, True, "|") + vbCrLf
-        ConLong = ConLong + "Town:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        ConLong = ConLong + "County:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        ConLong = ConLong + "PostCode:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        ExtractCode(OtherString2, True, "|")
-        ConLong = ConLong + "Country:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        ConLong = ConLong + "DeliveryPointSuffix:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        ExtractCode(OtherString2, True, "|")
-        ConLong = ConLong + "Organisation:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        ConLong = ConLong + "MailSort code:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        ConLong = ConLong + "Spare:" + ExtractCode(OtherString2, True, "|") + vbCrLf
-        TxtAddress.Text = ConLong
+        AddressText = "Company:" + ExtractCode(PremiseFields, True, "|") + vbCrLf
+        AddressText = AddressText + "Line1:" + ExtractCode(PremiseFields, True, "|") + vbCrLf
+        AddressText = AddressText + "Line2:" + ExtractCode(PremiseFields, True, "|") + vbCrLf
+        AddressText = AddressText + "Line3:" + ExtractCode(PremiseFields, True, "|") + vbCrLf
+        AddressText = AddressText + "Town:" + ExtractCode(SharedFields, True, "|") + vbCrLf
+        AddressText = AddressText + "County:" + ExtractCode(SharedFields, True, "|") + vbCrLf
+        AddressText = AddressText + "PostCode:" + ExtractCode(SharedFields, True, "|") + vbCrLf
+        ExtractCode(SharedFields, True, "|")
+        AddressText = AddressText + "Country:" + ExtractCode(SharedFields, True, "|") + vbCrLf
+        AddressText = AddressText + "DeliveryPointSuffix:" + ExtractCode(SharedFields, True, "|") + vbCrLf
+        ExtractCode(SharedFields, True, "|")
+        AddressText = AddressText + "Organisation:" + ExtractCode(SharedFields, True, "|") + vbCrLf
+        AddressText = AddressText + "MailSort code:" + ExtractCode(SharedFields, True, "|") + vbCrLf
+        AddressText = AddressText + "Spare:" + ExtractCode(SharedFields, True, "|") + vbCrLf
+        TxtAddress.Text = AddressText
 
     End Sub
 

@@ -5,9 +5,9 @@ Public Class LoadCombodata
 
 #Region "Variables"
 
-    Private ca As String
-    Private ct As String
-    Private co As String
+    Private PostcodeAreas As String
+    Private Towns As String
+    Private Counties As String
 
 #End Region
 
@@ -42,9 +42,9 @@ Public Class LoadCombodata
 
         ' Worked example: " <A>x,y,</A> " gives i = 2+3-1 = 4 and r = "x,y,</A> ", then j = 5 and
         ' the section is "x,y,".
-        ca = HTMLGetSection("<A>", " " & ResponseString & " ", "</A>")
-        ct = HTMLGetSection("<T>", " " & ResponseString & " ", "</T>")
-        co = HTMLGetSection("<O>", " " & ResponseString & " ", "</O>")
+        PostcodeAreas = HTMLGetSection("<A>", " " & ResponseString & " ", "</A>")
+        Towns = HTMLGetSection("<T>", " " & ResponseString & " ", "</T>")
+        Counties = HTMLGetSection("<O>", " " & ResponseString & " ", "</O>")
 
     End Sub
 
@@ -56,9 +56,9 @@ Public Class LoadCombodata
         TownCombo.Items.Clear()
         CountryCombo.Items.Clear()
         PostCodeCombo.Items.Clear()
-        loadCombo(ct, TownCombo)
-        loadCombo(co, CountryCombo)
-        loadCombo(ca, PostCodeCombo)
+        loadCombo(Towns, TownCombo)
+        loadCombo(Counties, CountryCombo)
+        loadCombo(PostcodeAreas, PostCodeCombo)
 
     End Sub
 
@@ -67,17 +67,17 @@ Public Class LoadCombodata
 #Region "Private Methods"
 
     Private Sub loadCombo(ByVal DATA As String, ByVal Combo As ComboBox)
-        Dim Line As String, v As ArrayList = New ArrayList
+        Dim Line As String, Entries As ArrayList = New ArrayList
         'extract the list entrys and create it as a arraylist.
         Line = ExtractCode(DATA, -1, ",")
         ' The loop ends at the first empty entry, so ",," cuts the list short, and text after the
         ' last comma is never added.
         Do While Line <> ""
-            v.Add(Trim(Line))
+            Entries.Add(Trim(Line))
             Line = ExtractCode(DATA, -1, ",")
         Loop
         'Set the comboboxes.
-        Combo.DataSource = v
+        Combo.DataSource = Entries
         Combo.Text = ""
     End Sub
 
@@ -89,8 +89,8 @@ Public Class LoadCombodata
         Else
             ExtractCode = Left$(Desc, i - 1)
         End If
-        ' Each extracted entry and its comma are cut from Desc. DATA is passed ByVal, so the ca,
-        ' ct and co fields stay whole for later calls.
+        ' Each extracted entry and its comma are cut from Desc. DATA is passed ByVal, so the
+        ' PostcodeAreas, Towns and Counties fields stay whole for later calls.
         If ConsumeCode <> 0 Then Desc = Right$(Desc, Len(Desc) - Len(ExtractCode) - 1)
     End Function
 

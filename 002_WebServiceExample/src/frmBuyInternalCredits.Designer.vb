@@ -22,8 +22,8 @@ Partial Class frmBuyInternalCredits
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.InpNumberOfUsers = New System.Windows.Forms.TextBox
-        Me.NumberOfUsers = New System.Windows.Forms.Label
+        Me.InpNumberOfCredits = New System.Windows.Forms.TextBox
+        Me.NumberOfCredits = New System.Windows.Forms.Label
         Me.Button1 = New System.Windows.Forms.Button
         Me.InpResult = New System.Windows.Forms.TextBox
         Me.Label1 = New System.Windows.Forms.Label
@@ -32,21 +32,21 @@ Partial Class frmBuyInternalCredits
         Me.Label3 = New System.Windows.Forms.Label
         Me.SuspendLayout()
         '
-        'InpNumberOfUsers
+        'InpNumberOfCredits
         '
-        Me.InpNumberOfUsers.Location = New System.Drawing.Point(197, 14)
-        Me.InpNumberOfUsers.Name = "InpNumberOfUsers"
-        Me.InpNumberOfUsers.Size = New System.Drawing.Size(48, 20)
-        Me.InpNumberOfUsers.TabIndex = 35
-        Me.InpNumberOfUsers.Text = "500"
+        Me.InpNumberOfCredits.Location = New System.Drawing.Point(197, 14)
+        Me.InpNumberOfCredits.Name = "InpNumberOfCredits"
+        Me.InpNumberOfCredits.Size = New System.Drawing.Size(48, 20)
+        Me.InpNumberOfCredits.TabIndex = 35
+        Me.InpNumberOfCredits.Text = "500"
         '
-        'NumberOfUsers
+        'NumberOfCredits
         '
-        Me.NumberOfUsers.Location = New System.Drawing.Point(13, 14)
-        Me.NumberOfUsers.Name = "NumberOfUsers"
-        Me.NumberOfUsers.Size = New System.Drawing.Size(126, 23)
-        Me.NumberOfUsers.TabIndex = 34
-        Me.NumberOfUsers.Text = "Number of Credits:"
+        Me.NumberOfCredits.Location = New System.Drawing.Point(13, 14)
+        Me.NumberOfCredits.Name = "NumberOfCredits"
+        Me.NumberOfCredits.Size = New System.Drawing.Size(126, 23)
+        Me.NumberOfCredits.TabIndex = 34
+        Me.NumberOfCredits.Text = "Number of Credits:"
         '
         'Button1
         '
@@ -113,16 +113,16 @@ Partial Class frmBuyInternalCredits
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.InpResult)
         Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.InpNumberOfUsers)
-        Me.Controls.Add(Me.NumberOfUsers)
+        Me.Controls.Add(Me.InpNumberOfCredits)
+        Me.Controls.Add(Me.NumberOfCredits)
         Me.Name = "frmBuyInternalCredits"
         Me.Text = "Buy Internal Credits"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents InpNumberOfUsers As System.Windows.Forms.TextBox
-    Friend WithEvents NumberOfUsers As System.Windows.Forms.Label
+    Friend WithEvents InpNumberOfCredits As System.Windows.Forms.TextBox
+    Friend WithEvents NumberOfCredits As System.Windows.Forms.Label
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents InpResult As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -20,7 +20,7 @@ Public Class frmBuyInternalCredits
 
         ' Implicit conversion: blank or non-numeric text throws here before any request, and a
         ' fraction is rounded to a whole number.
-        NumberOfCredits = Me.InpNumberOfUsers.Text
+        NumberOfCredits = Me.InpNumberOfCredits.Text
         ItemNumber = ""
 
         'Call the website service

@@ -65,7 +65,7 @@ Public Class frmBuyInternalUSERS
         End If
     End Sub
 
-    Private Sub frmBuyLicenses_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBuyInternalUSERS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 End Class

@@ -23,7 +23,7 @@ Partial Class frmGetPricesInternalCREDITS
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.InpNumberOfCredits = New System.Windows.Forms.TextBox
-        Me.NumberOfUsers = New System.Windows.Forms.Label
+        Me.NumberOfCredits = New System.Windows.Forms.Label
         Me.Button1 = New System.Windows.Forms.Button
         Me.InpResult = New System.Windows.Forms.TextBox
         Me.SuspendLayout()
@@ -36,13 +36,13 @@ Partial Class frmGetPricesInternalCREDITS
         Me.InpNumberOfCredits.TabIndex = 35
         Me.InpNumberOfCredits.Text = "500"
         '
-        'NumberOfUsers
+        'NumberOfCredits
         '
-        Me.NumberOfUsers.Location = New System.Drawing.Point(13, 14)
-        Me.NumberOfUsers.Name = "NumberOfUsers"
-        Me.NumberOfUsers.Size = New System.Drawing.Size(126, 23)
-        Me.NumberOfUsers.TabIndex = 34
-        Me.NumberOfUsers.Text = "Number of Credits:"
+        Me.NumberOfCredits.Location = New System.Drawing.Point(13, 14)
+        Me.NumberOfCredits.Name = "NumberOfCredits"
+        Me.NumberOfCredits.Size = New System.Drawing.Size(126, 23)
+        Me.NumberOfCredits.TabIndex = 34
+        Me.NumberOfCredits.Text = "Number of Credits:"
         '
         'Button1
         '
@@ -71,7 +71,7 @@ Partial Class frmGetPricesInternalCREDITS
         Me.Controls.Add(Me.InpResult)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.InpNumberOfCredits)
-        Me.Controls.Add(Me.NumberOfUsers)
+        Me.Controls.Add(Me.NumberOfCredits)
         Me.Name = "frmGetPricesCREDITS"
         Me.Text = "Get Prices for Internal CREDITS"
         Me.ResumeLayout(False)
@@ -79,7 +79,7 @@ Partial Class frmGetPricesInternalCREDITS
 
     End Sub
     Friend WithEvents InpNumberOfCredits As System.Windows.Forms.TextBox
-    Friend WithEvents NumberOfUsers As System.Windows.Forms.Label
+    Friend WithEvents NumberOfCredits As System.Windows.Forms.Label
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents InpResult As System.Windows.Forms.TextBox
 End Class
