@@ -156,8 +156,6 @@ ErroDetect:
     Public Function FileGetALLText(ByVal Filename As String, Optional ByVal CharToNewLine As String = "", Optional ByVal NewLineMarker As String = "", Optional ByVal WaitforFileToExist As Integer = 0) As String
         FileGetALLText = ""
         Try
-            Dim lFile As Long
-            lFile = FreeFile()
             If My.Computer.FileSystem.FileExists(Filename) Then
                 FileGetALLText = My.Computer.FileSystem.ReadAllText(Filename)
             Else

@@ -1,5 +1,5 @@
 Public Class frmAddLicence
-    Public t As String
+    Public Mode As String
     Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
         Call Command2_Click()
     End Sub
@@ -236,23 +236,23 @@ CERT_END:
     ''' <summary>
     ''' Refresh and DoEvents paint the message before the caller blocks on a network call.
     ''' </summary>
-    Public Sub ShowFirstSplashScreen(ByVal t As String)
+    Public Sub ShowFirstSplashScreen(ByVal Message As String)
         ' Display the 'FirstInstall Splash Screen'/message for first Postcode unlock
         ' The form is resident and just needs 'showing'
         FrmSplashFirst.Text = ApplicationName
-        FrmSplashFirst.Label1.Text = t
+        FrmSplashFirst.Label1.Text = Message
         FrmSplashFirst.Show()
         FrmSplashFirst.Refresh()
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
     Private Sub Command6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command6.Click
-        Call HineThis()
+        Call HideThis()
     End Sub
     ''' <summary>
     ''' On Error Resume Next lets the main window still show if refreshing the list fails.
     ''' </summary>
-    Public Sub HineThis()
+    Public Sub HideThis()
         On Error Resume Next
         Me.Close()
         Licenses.LoadListBox(frmMain.List1)
@@ -286,9 +286,9 @@ CERT_END:
             Label4.Visible = False
         End If
         Me.Text = ApplicationName & " : " & Me.Text
-        ' t must be set before Load; "ADD" gives the new-licence text, any other value the renewal
+        ' Mode must be set before Load; "ADD" gives the new-licence text, any other value the renewal
         ' text.
-        If t = "ADD" Then
+        If Mode = "ADD" Then
             Label2.Text = "To obtain new license either:" & vbCrLf & "    Phone " & PhoneNumber & vbCrLf & vbCrLf & _
                 "Quoting your site code (Above)" & vbCrLf & "then enter your Activation code to activate License (sen" & _
                          "t via e-mail)" & vbCrLf

@@ -80,36 +80,35 @@ Public Class frmMain
             frmAddLicence.LicenseDetails = Manager.GetDetailedSummary
             frmAddLicence.InpLicenseID.Text = Manager.GetCOID
             If frmAddLicence.InpLicenseID.Text = "0" Then frmAddLicence.InpLicenseID.Text = ""
-            frmAddLicence.t = "ADD"
+            frmAddLicence.Mode = "ADD"
             frmAddLicence.ShowDialog()
         End If
     End Sub
 
     Private Sub Command5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command5.Click
-        Dim t As String
+        Dim Message As String
 
-        Dim MoreFilesNeeded As Boolean = False
-        t = "To update your local data files please download the appropriate file from the following web page, then replace the existing file in " & SettupDir
-        MsgBox(t, MsgBoxStyle.Information, "Update data files")
+        Message = "To update your local data files please download the appropriate file from the following web page, then replace the existing file in " & SettupDir
+        MsgBox(Message, MsgBoxStyle.Information, "Update data files")
         DisplayWebPage("http://www.postcode-lookup.example/Software/LocalDataUpdate.htm")
     End Sub
 
 
     Sub GetBrandSettings()
-        Const TempFile As String = "Brand.xml"
-        Dim SharedFiles As String
-        Dim MoreFilesToGetBuffer As String
+        Const BrandFileName As String = "Brand.xml"
+        Dim BrandFile As String
+        Dim BrandXML As String
 
-        SharedFiles = SettupDir & "\" & TempFile
+        BrandFile = SettupDir & "\" & BrandFileName
         allowInternet = "ON"
-        If My.Computer.FileSystem.FileExists(SharedFiles) Then
-            MoreFilesToGetBuffer = FileGetALLText(SharedFiles, "", "", 0)
-            ApplicationName = HTMLGetSection("<ApplicationName>", MoreFilesToGetBuffer, "</ApplicationName>", 0)
-            PhoneNumber = HTMLGetSection("<PhoneNumber>", MoreFilesToGetBuffer, "</PhoneNumber>", 0)
-            eMail = HTMLGetSection("<eMail>", MoreFilesToGetBuffer, "</eMail>", 0)
-            allowInternet = HTMLGetSection("<allowInternet>", MoreFilesToGetBuffer, "</allowInternet>", 0)
-            Para1 = HTMLGetSection("<para1>", MoreFilesToGetBuffer, "</para1>", 0)
-            Para2 = HTMLGetSection("<para2>", MoreFilesToGetBuffer, "</para2>", 0)
+        If My.Computer.FileSystem.FileExists(BrandFile) Then
+            BrandXML = FileGetALLText(BrandFile, "", "", 0)
+            ApplicationName = HTMLGetSection("<ApplicationName>", BrandXML, "</ApplicationName>", 0)
+            PhoneNumber = HTMLGetSection("<PhoneNumber>", BrandXML, "</PhoneNumber>", 0)
+            eMail = HTMLGetSection("<eMail>", BrandXML, "</eMail>", 0)
+            allowInternet = HTMLGetSection("<allowInternet>", BrandXML, "</allowInternet>", 0)
+            Para1 = HTMLGetSection("<para1>", BrandXML, "</para1>", 0)
+            Para2 = HTMLGetSection("<para2>", BrandXML, "</para2>", 0)
         End If
     End Sub
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -120,19 +119,18 @@ Public Class frmMain
             GetBrandSettings()
             Dim NoLicenseFile As Boolean = Not My.Computer.FileSystem.FileExists(SettupDir & "\License.dat")
             setSummary()
-            Dim MoreFilesNeeded As Boolean = False
             PhoneNumber = "01632 960000"
             LastPos = "AreUpdatesPresent"
             ApplicationName = "TelteLix"
             GetBrandSettings()
             If AreUpdatesPresent() Then
                 If MsgBox("Data Update files are present, do you want to upply these updates?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ApplicationName) = MsgBoxResult.Yes Then
-                    Dim t = Text
+                    Dim oldText = Text
                     Text = "Applying updates,  please wait..."
                     LastPos = "UpdateData"
                     Manager.UpdateData(True, ApplicationName, SettupDir, -1)
                     setSummary()
-                    Text = t
+                    Text = oldText
                 End If
             End If
             Internet.ServerURL = "http://www.lookup-admin.example"
@@ -156,7 +154,7 @@ Public Class frmMain
             If frmAddLicence.InpLicenseID.Text = "0" Then
                 frmAddLicence.InpLicenseID.Text = ""
             End If
-            frmAddLicence.t = "ADD"
+            frmAddLicence.Mode = "ADD"
             frmAddLicence.Show()
         End If
     End Sub
@@ -190,16 +188,16 @@ Public Class frmMain
 
     Private Sub DownloadApplicationDefinitionsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DownloadApplicationDefinitionsToolStripMenuItem.Click
         If MsgBox("This will download the Application Definitions for the TelteLix Desktop Software.  It only takes a few seconds.  Continue?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ApplicationName) = MsgBoxResult.Yes Then
-            Dim ua As String
-            Dim ub As String
+            Dim DefinitionsURL As String
+            Dim Definitions As String
             Dim oldText = Me.Text
-            ua = "http://www.lookup-admin.example/GetDefinitions.aspx"
-            ua &= "?pv=" & 99 & "&co=" & 1
+            DefinitionsURL = "http://www.lookup-admin.example/GetDefinitions.aspx"
+            DefinitionsURL &= "?pv=" & 99 & "&co=" & 1
             Me.Text = "Downloading definitions,  please wait..."
 
-            ub = GetDataFromHTTPRequest(ua)
-            If Len(ub) > 1000 Then
-                FileWriteTextOverright(SettupDir & "\Definitions.xml", ub)
+            Definitions = GetDataFromHTTPRequest(DefinitionsURL)
+            If Len(Definitions) > 1000 Then
+                FileWriteTextOverright(SettupDir & "\Definitions.xml", Definitions)
                 MsgBox("The file " & SettupDir & "\Definitions.xml has been written, this may need copying to other computers if TelteLix is installed on each computer.", MsgBoxStyle.Information, ApplicationName)
             Else
                 MsgBox("Failed to download!   Internet connection may be down or firewall blocking the communication", MsgBoxStyle.Information, ApplicationName)
@@ -215,7 +213,6 @@ Public Class frmMain
     Sub showWebdataStatus(ByVal GotoStatus)
         Dim PostFix As String
         If GotoStatus Then PostFix = "#Status"
-        Dim MoreFilesNeeded As Boolean = False
         If My.Computer.FileSystem.FileExists(SettupDir & "\lookup.exe") Then
             DisplayWebPage("http://www.postcode-lookup.example/Software/LocalData" & PostFix)
         Else

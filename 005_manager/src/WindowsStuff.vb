@@ -31,9 +31,7 @@ Module WindowsStuff
 
             Dim WinTextLen As Integer
             WinTextLen = GetWindowText(hwnd, strWinText.Value, 249)
-            Dim Tst As String
-            Tst = strWinText.ToString
-            If UCase(Left(Tst, Len(Title))) = UCase(Title) Then
+            If UCase(Left(strWinText.ToString, Len(Title))) = UCase(Title) Then
                 IsApplicationInWindowList = True
                 GoTo ExitLoop
             End If
@@ -70,9 +68,7 @@ ExitLoop:
                     If lResult Then
 
                         WinTextLen = GetWindowText(hwnd, strWinText.Value, 249)
-                        Dim Tst As String
-                        Tst = strWinText.ToString
-                        WinText = StripHidden(Tst)
+                        WinText = StripHidden(strWinText.ToString)
 
                         If WinText <> "" Then
                             GetApplicationInWindowList = GetApplicationInWindowList & ":App " & Cnt & ":" & WinText
