@@ -55,11 +55,9 @@ Partial Module Globals
     Function FileGetALLText(Filename As String, Optional ByVal CharToNewLine As String = "", Optional ByVal NewLineMarker As String = "", Optional ByVal WaitforFileToExist As Integer = 0) As String
 
         Dim wholetext As String = ""
-        Dim Filenum As Long
         Dim XCntr As Integer = 0
 
         Try
-            Filenum = FreeFile()
             If My.Computer.FileSystem.FileExists(Filename) = True Then
 
                 wholetext = My.Computer.FileSystem.ReadAllText(Filename)
@@ -204,12 +202,12 @@ ExitFunction:
             'to obtain the IP stream
             resp = req.GetResponse()
             'using the response we can get access to the returned IP stream
-            Dim ip As IO.Stream
+            Dim ResponseStream As IO.Stream
             'create a stream object
-            ip = resp.GetResponseStream
+            ResponseStream = resp.GetResponseStream
 
-            Dim reader As New System.IO.StreamReader(ip)
-            Dim str As String = (reader.ReadToEnd)
+            Dim reader As New System.IO.StreamReader(ResponseStream)
+            Dim str As String = reader.ReadToEnd
             resp.Close()
             str = str.Replace("&amp;", "&")
 
@@ -241,7 +239,6 @@ ExitFunction:
 
         Dim Waittill As Integer = 100
         Dim TimesTried As Integer = 0
-        Dim XX As Boolean = EncryptFiles
         Data = scrableData(Data)
 Again:
         On Error GoTo ErrorLogged
@@ -432,10 +429,10 @@ ExitFunction:
     End Function
 
     Function ChangeFolderFileDate(Filename As String, wDay As Long, wMonth As Long, wYear As Long, wHour As Long, wMinute As Long, wSecond As Long) As Boolean
-        Dim xxx As New Date(CInt(wYear), CInt(wMonth), CInt(wDay), CInt(wHour), CInt(wMinute), CInt(wSecond))
-        System.IO.File.SetCreationTime(Filename, xxx)
-        System.IO.File.SetLastAccessTime(Filename, xxx)
-        System.IO.File.SetLastWriteTime(Filename, xxx)
+        Dim FileDate As New Date(wYear, wMonth, wDay, wHour, wMinute, wSecond)
+        System.IO.File.SetCreationTime(Filename, FileDate)
+        System.IO.File.SetLastAccessTime(Filename, FileDate)
+        System.IO.File.SetLastWriteTime(Filename, FileDate)
     End Function
 
     Function scrable(ByVal Desc As String) As String
@@ -667,28 +664,27 @@ ExitFunction:
         UniqueAdd = Replace(UniqueAdd, "||", "|")
 
         pos = CountCertainLetters(UniqueAdd, "|")
-        Dim ex As String = ExtractCode(CommonAddress, -1, "|")
-        If ex <> "" Then
-            UniqueAdd = UniqueAdd & " " & ex & "|"
+        Dim FirstCommonField As String = ExtractCode(CommonAddress, -1, "|")
+        If FirstCommonField <> "" Then
+            UniqueAdd = UniqueAdd & " " & FirstCommonField & "|"
         End If
         pos = CountCertainLetters(UniqueAdd, "|")
 
         Dim pos2 As Long = CountCertainLetters(CommonAddress, "|")
-        Dim Res As Long = 14 - (pos2 + pos)
+        Dim MissingFields As Long = 14 - (pos2 + pos)
         Dim j As Long
-        If Res = 0 Then
-        ElseIf Res > 0 Then
+        If MissingFields = 0 Then
+        ElseIf MissingFields > 0 Then
 
-            Dim xx2 As String = ""
-            For j = 1 To Res
-                xx2 = xx2 & "|"
+            Dim Padding As String = ""
+            For j = 1 To MissingFields
+                Padding = Padding & "|"
             Next
-            CommonAddress = xx2 & CommonAddress
+            CommonAddress = Padding & CommonAddress
 
         Else
-            For j = 1 To Math.Abs(Res) 'Dispose extra
-                Dim xx2 As String
-                xx2 = ExtractCode(CommonAddress, -1, "|")
+            For j = 1 To Math.Abs(MissingFields) 'Dispose extra
+                ExtractCode(CommonAddress, -1, "|")
 
             Next
         End If
@@ -748,12 +744,12 @@ ExitFunction:
 
         Dim i As Long = 0
         Dim Build As String = ""
-        Dim c As Long = 0
+        Dim WordCount As Long = 0
 
         For i = 1 To Len(Desc)
             If Mid(Desc, i, 1) = [char] Then
-                c = c + 1
-                If c = NoWords Then
+                WordCount = WordCount + 1
+                If WordCount = NoWords Then
                     Exit For
 
                 End If

@@ -6,7 +6,7 @@ Public Class IxdaBex
     Public General_Pop_Message As String
     Public General_LookupListVersion As String
 
-    Const ServerURL_Setto As String = "http://www.addressdata.example"
+    Const DefaultServerURL As String = "http://www.addressdata.example"
     Public ServerURL As String
     Private ResellerID_ As Long
 
@@ -149,7 +149,7 @@ Public Class IxdaBex
         End If
     End Function
 
-    Private Sub ReadXMLToRecords(ByVal XML As String, ByVal DoubleCheckTahtdataIsRetured As Integer)
+    Private Sub ReadXMLToRecords(ByVal XML As String, ByVal DoubleCheckThatDataIsReturned As Integer)
         On Error Resume Next
         If InStr(XML, "<confirm>") = 0 Then
             If DataPath_ = "" Then
@@ -199,7 +199,7 @@ Public Class IxdaBex
             Address_PoBox = GetBetweenTags("<pobox>", XML, "</pobox>", False, "")
             Address_Rawpostcode = GetBetweenTags("<rawpostcode>", XML, "</rawpostcode>", False, "")
             Address_Mailsort = GetBetweenTags("<pz_mailsort>", XML, "</pz_mailsort>", False, "")
-            If DoubleCheckTahtdataIsRetured <> 0 Then
+            If DoubleCheckThatDataIsReturned <> 0 Then
                 If Address_Postcode = "" Then
                     General_confirm = False
                 End If
@@ -320,7 +320,7 @@ Public Class IxdaBex
     Private Function GetUrlforPrefuredMaps(ByVal Postcode As String, ByVal ZoomLevel As String) As String
         Dim Result As String = ""
         Try
-            If ServerURL = "" Then ServerURL = ServerURL_Setto
+            If ServerURL = "" Then ServerURL = DefaultServerURL
             If Len(Postcode) > 4 And Len(Postcode) < 9 Then
                 Dim URL As String = ServerURL & "/xmlservice/GetUrlforPrefuredMap.aspx"
                 URL = URL & "?postcode=" & Postcode & "&zoomlevel=" & ZoomLevel & "&COM2=1"
@@ -372,7 +372,7 @@ Public Class IxdaBex
 
     Public Sub OpenAnAccountAndLinkToResellerForInternalUse()
         Try
-            If ServerURL = "" Then ServerURL = ServerURL_Setto
+            If ServerURL = "" Then ServerURL = DefaultServerURL
             Dim URL As String = ServerURL & "/A2CustomerAccount/WebAccountCreateFromReseller.aspx"
             URL = URL & "?r=I&id=" & CStr(ResellerID_)
             DisplayWebPage(URL)
@@ -383,7 +383,7 @@ Public Class IxdaBex
 
     Public Sub OpenAnAccountAndLinkToResellerForWebUse()
         Try
-            If ServerURL = "" Then ServerURL = ServerURL_Setto
+            If ServerURL = "" Then ServerURL = DefaultServerURL
             Dim URL As String = ServerURL & "/A2CustomerAccount/WebAccountCreateFromReseller.aspx"
             URL = URL & "?r=W&id=" & CStr(ResellerID_)
             DisplayWebPage(URL)
@@ -394,7 +394,7 @@ Public Class IxdaBex
 
     Public Sub OpenAnAccountAndLinkToResellerForWebAndInternalUse()
         Try
-            If ServerURL = "" Then ServerURL = ServerURL_Setto
+            If ServerURL = "" Then ServerURL = DefaultServerURL
             Dim URL As String = ServerURL & "/A2CustomerAccount/WebAccountCreateFromReseller.aspx"
             URL = URL & "?r=&id=" & CStr(ResellerID_)
             DisplayWebPage(URL)
@@ -481,7 +481,7 @@ Public Class IxdaBex
     Public Function GetThoroughfareAddressRecord(ByVal Postcode As String) As Boolean
         On Error GoTo ErrorHandler
         If ServerURL = "" Then
-            ServerURL = ServerURL_Setto
+            ServerURL = DefaultServerURL
         End If
         GetThoroughfareAddressRecord = False
         General_credits_display_text = ""
@@ -577,7 +577,7 @@ ErrorHandler:
     End Function
 
     Public Function GetInternetLicenseDetails(ByVal SearchType As String, ByRef errormessage As String, ByRef validlicense As String, ByRef licensestatustext As String, ByRef ondemo As String, ByRef demoarea As String, ByRef demoexpire As String, ByRef REID As String) As Boolean
-        If ServerURL = "" Then ServerURL = ServerURL_Setto
+        If ServerURL = "" Then ServerURL = DefaultServerURL
         Dim Found As Boolean
         Dim URL As String = ServerURL & "/xmlservice/XMLAccountInfo.aspx"
         URL = URL & "?datakey=" & DataKey_ & "&searchtype=" & SearchType
@@ -600,7 +600,7 @@ ErrorHandler:
     Public Function SearchForFullAddressWithDialogue(ByVal PostcodePrima As String, ByVal Caption As String, ByVal ShowLicienceDetails As Boolean, ByVal AllowManageAccount As Boolean, ByVal DisplayErrors As Boolean) As Boolean
         On Error GoTo ErrorHandler
         If ServerURL = "" Then
-            ServerURL = ServerURL_Setto
+            ServerURL = DefaultServerURL
         End If
         If DataPath_ <> "" Then
             If Not CheckDataPath(DisplayErrors, "PAF_FULL.dat") Then
@@ -634,7 +634,7 @@ ErrorHandler:
     Public Function SearchForFullAddressWithDialogueAdv(ByVal PostcodePrima As String, ByVal Caption As String, ByVal path As String, ByVal ShowLicienceDetails As Boolean, ByVal AllowManageAccount As Boolean, ByVal DisplayErrors As Boolean) As Boolean
         On Error GoTo ErrorHandler
         If ServerURL = "" Then
-            ServerURL = ServerURL_Setto
+            ServerURL = DefaultServerURL
         End If
         SearchForFullAddressWithDialogueAdv = False
         If DataPath_ <> "" Then
@@ -696,7 +696,7 @@ ErrorHandler:
     Public Function GetFullAddressToList(ByVal Postcode As String) As Boolean
         On Error GoTo ErrorHandler
         If ServerURL = "" Then
-            ServerURL = ServerURL_Setto
+            ServerURL = DefaultServerURL
         End If
         GetFullAddressToList = False
         General_credits_display_text = ""
@@ -982,7 +982,7 @@ ErrorHandler:
     Public Function GetFullAddressRecordByAddressID(ByVal AddressID As String) As Boolean
         On Error GoTo ErrorHandler
         If ServerURL = "" Then
-            ServerURL = ServerURL_Setto
+            ServerURL = DefaultServerURL
         End If
         GetFullAddressRecordByAddressID = False
         General_credits_display_text = ""
@@ -1111,7 +1111,7 @@ ErrorHandler:
         Dim HomeLat As Double, HomeLong As Double
         On Error GoTo ErrorHandler
         If ServerURL = "" Then
-            ServerURL = ServerURL_Setto
+            ServerURL = DefaultServerURL
         End If
         GetPostZonAddressRecord = False
         General_credits_display_text = ""
@@ -1298,7 +1298,7 @@ ErrorHandler:
     Public Function GetFullAddressToListAdv(ByVal company As String, ByVal house As String, ByVal street As String, ByVal town As String, ByVal county As String, ByVal postcodearea As String) As Boolean
         On Error GoTo ErrorHandler
         If ServerURL = "" Then
-            ServerURL = ServerURL_Setto
+            ServerURL = DefaultServerURL
         End If
         GetFullAddressToListAdv = False
         General_credits_display_text = ""

@@ -12,7 +12,7 @@ Friend Class AdvSearch
     Private Counter As Long
     Private ImageListForTree As ImageList
     Private QueryInProgress As Integer
-    Private ct, co, ca As String 'towns, counties, postcodes
+    Private Towns, Counties, PostcodeAreas As String
     Private AddressObj As IxdaBex
     Private FileName_LookupVersion As String
     Private FileName_LookupDataFilename As String
@@ -345,9 +345,9 @@ ErrorHandler:
             Case 3 'Line3Control
             Case 4 'town
                 If TownCombo.Text <> "" Then
-                    ' Wrapping both sides in commas matches whole entries only. With ct =
+                    ' Wrapping both sides in commas matches whole entries only. With Towns =
                     ' "Bath,Bathgate", "Bath" is found but "Bat" is not.
-                    If InStr("," & ct & ",", "," & TownCombo.Text & ",") = 0 Then
+                    If InStr("," & Towns & ",", "," & TownCombo.Text & ",") = 0 Then
                         Beep()
                         Cancel = True
                         ShowBottomWarning("Can only select values from the list!")
@@ -355,7 +355,7 @@ ErrorHandler:
                 End If
             Case 5 ' county
                 If CountryCombo.Text <> "" Then
-                    If InStr("," & co & ",", "," & CountryCombo.Text & ",") = 0 Then
+                    If InStr("," & Counties & ",", "," & CountryCombo.Text & ",") = 0 Then
                         Beep()
                         Cancel = True
                         ShowBottomWarning("Can only select values from the list!")
@@ -363,7 +363,7 @@ ErrorHandler:
                 End If
             Case 6 'postcode
                 If PostCodeCombo.Text <> "" Then
-                    If InStr("," & ca & ",", "," & PostCodeCombo.Text & ",") = 0 Then
+                    If InStr("," & PostcodeAreas & ",", "," & PostCodeCombo.Text & ",") = 0 Then
                         Beep()
                         Cancel = True
                         ShowBottomWarning("Can only select values from the list!")
@@ -378,11 +378,11 @@ ErrorHandler:
         ' before enabling the timer.
         Select Case Counter
             Case 0
-                loadCombo(co, CountryCombo)
+                loadCombo(Counties, CountryCombo)
             Case 1
-                loadCombo(ct, TownCombo)
+                loadCombo(Towns, TownCombo)
             Case 2
-                loadCombo(ca, PostCodeCombo)
+                loadCombo(PostcodeAreas, PostCodeCombo)
             Case Else
                 LoadCombosTimer.Enabled = False
         End Select
@@ -488,9 +488,9 @@ ErrorHandler:
             If FileExists(FileName_LookupDataFilename) Then
                 'need to process the data 
                 Dim data As String = FileGetALLText(FileName_LookupDataFilename, "", "", 0)
-                ca = HTMLGetSection("<A>", " " & data & " ", "</A>", 0) 'postcodes
-                ct = HTMLGetSection("<T>", " " & data & " ", "</T>", 0) 'towns
-                co = HTMLGetSection("<O>", " " & data & " ", "</O>", 0) 'counties
+                PostcodeAreas = HTMLGetSection("<A>", " " & data & " ", "</A>", 0)
+                Towns = HTMLGetSection("<T>", " " & data & " ", "</T>", 0)
+                Counties = HTMLGetSection("<O>", " " & data & " ", "</O>", 0)
                 Counter = 0
                 ' The combos are filled later, one per timer tick, by LoadTimer_Tick.
                 LoadCombosTimer.Enabled = True

@@ -21,9 +21,6 @@ Friend Class frmAddress
     Public path As String
     Public ret As Boolean
     Public GotoHelp As Boolean
-    Private ca As String
-    Private ct As String
-    Private co As String
 
     Private Sub AddressList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddressList.DoubleClick
         'Mouse Double clock on a address in the list,
