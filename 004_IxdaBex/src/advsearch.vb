@@ -74,7 +74,6 @@ Friend Class AdvSearch
     End Sub
 
     Public Function Find(ByVal ShowLicienceDetails As Integer, ByVal DisplayErrors As Integer)
-        Dim CallRet As Object
         Dim Current_Forms_Caption As String
         Dim TempResults As Integer
         Dim Line1, Line2, Line3, Town, Country, PostCode As String
@@ -111,24 +110,23 @@ Friend Class AdvSearch
                     'display results
                     ResultsList.Items.Clear()
                     listOfIDs.Clear()
-                    Dim String1, String2, String3 As String
-                    Dim Counter As Integer
-                    String1 = ""
-                    String2 = ""
-                    String3 = ""
+                    Dim AddressLine, AddressID, LineType As String
+                    AddressLine = ""
+                    AddressID = ""
+                    LineType = ""
                     TempResults = 0
-                    String1 = .GetFullAddressLineForSelectionAdv(String2, String3)
+                    AddressLine = .GetFullAddressLineForSelectionAdv(AddressID, LineType)
                     'at worst it will return an empty string so always read once
                     '99 results limit
                     TempResults = 0
                     If .RecordCount < 99 Then TempResults = -1
                     ' The address object signals the end of the results with an empty line.
-                    Do While String1 <> ""
-                        ResultsList.Items.Add(String1)
+                    Do While AddressLine <> ""
+                        ResultsList.Items.Add(AddressLine)
                         ' listOfIDs must stay index-aligned with ResultsList.Items. SelectFromTree
                         ' maps the selected row to an address ID by position.
-                        listOfIDs.Add(Trim(String2))
-                        String1 = .GetFullAddressLineForSelectionAdv(String2, String3)
+                        listOfIDs.Add(Trim(AddressID))
+                        AddressLine = .GetFullAddressLineForSelectionAdv(AddressID, LineType)
                     Loop
 
                     ParentForm.Cursor = Cursors.Arrow
@@ -193,14 +191,13 @@ ErrorHandler:
     ''' and false if not.</remarks>
     Public Function UpdateList(Optional ByVal Silent As Integer = 0) As Boolean
         Dim ReturnedData As String
-        Dim tempstring As String
         Dim VersionToSave As String
         UpdateList = False
-        Dim old As String
-        old = ParentForm.Text
+        Dim OldCaption As String
+        OldCaption = ParentForm.Text
         ParentForm.Text = "Downloading Data, please wait..."
         ReturnedData = GetDataFromHTTPRequest(AddressObj.ServerURL & "/XMLService/GetLookups.aspx?datatype=1")
-        ParentForm.Text = old
+        ParentForm.Text = OldCaption
         ' Both files are written only when the response contains the version tag. Otherwise the
         ' existing local lists stay untouched.
         If InStr(ReturnedData, "<LookupListVersion>") > 0 Then
@@ -226,17 +223,17 @@ ErrorHandler:
 
     End Function
     Private Sub loadCombo(ByVal Data As String, ByVal Combo As ComboBox)
-        Dim tempstring, tempstring2 As String
-        Dim code As String
+        Dim RemainingData As String
+        Dim Entry As String
         Dim Items As ArrayList
         Items = New ArrayList()
-        tempstring = Data
-        code = ExtractCode(tempstring, -1, ",")
+        RemainingData = Data
+        Entry = ExtractCode(RemainingData, -1, ",")
         ' The loop stops at the first empty item, so an empty entry between two commas ends the
         ' list early.
-        Do While code <> ""
-            Items.Add(Trim(code))
-            code = ExtractCode(tempstring, -1, ",")
+        Do While Entry <> ""
+            Items.Add(Trim(Entry))
+            Entry = ExtractCode(RemainingData, -1, ",")
         Loop
         Combo.DataSource = Items
         ' Clears the text after binding so no list entry appears chosen.
@@ -403,24 +400,24 @@ ErrorHandler:
     End Sub
 
     Public Sub OneLostFocus()
-        Dim er As Integer
-        Dim in_progress As String
-        er = 0
-        in_progress = ""
+        Dim MissingSection As Integer
+        Dim CriteriaSummary As String
+        MissingSection = 0
+        CriteriaSummary = ""
         RightTopSectionWarning.Visible = False
         RightBottomSectionWarning.Visible = False
         ' Find is enabled only when at least one address line and at least one of town, county or
-        ' postcode is filled in. A -1 in er marks a missing section.
-        If Line1Control.Text = "" And Line2Control.Text = "" And Line3Control.Text = "" Then RightTopSectionWarning.Visible = True : RightTopSectionWarning.Text = "Enter some criteria!" : er = -1
-        If CountryCombo.Text = "" And PostCodeCombo.Text = "" And TownCombo.Text = "" Then RightBottomSectionWarning.Visible = True : RightBottomSectionWarning.Text = "Select one of these!" : er = -1
-        buildSummary(Line1Control.Text, "Organisation", in_progress, " AND ")
-        buildSummary(Line2Control.Text, "Building Name/No", in_progress, " AND ")
-        buildSummary(Line3Control.Text, "Street/Road/Av", in_progress, " AND ")
-        buildSummary(TownCombo.Text, "Town/City", in_progress, " IN ")
-        buildSummary(CountryCombo.Text, "County", in_progress, " IN ")
-        buildSummary(PostCodeCombo.Text, "Postcode", in_progress, " IN ")
-        CriteriaLabel.Text = in_progress
-        If er <> 0 Then
+        ' postcode is filled in. MissingSection is -1 when either is empty.
+        If Line1Control.Text = "" And Line2Control.Text = "" And Line3Control.Text = "" Then RightTopSectionWarning.Visible = True : RightTopSectionWarning.Text = "Enter some criteria!" : MissingSection = -1
+        If CountryCombo.Text = "" And PostCodeCombo.Text = "" And TownCombo.Text = "" Then RightBottomSectionWarning.Visible = True : RightBottomSectionWarning.Text = "Select one of these!" : MissingSection = -1
+        buildSummary(Line1Control.Text, "Organisation", CriteriaSummary, " AND ")
+        buildSummary(Line2Control.Text, "Building Name/No", CriteriaSummary, " AND ")
+        buildSummary(Line3Control.Text, "Street/Road/Av", CriteriaSummary, " AND ")
+        buildSummary(TownCombo.Text, "Town/City", CriteriaSummary, " IN ")
+        buildSummary(CountryCombo.Text, "County", CriteriaSummary, " IN ")
+        buildSummary(PostCodeCombo.Text, "Postcode", CriteriaSummary, " IN ")
+        CriteriaLabel.Text = CriteriaSummary
+        If MissingSection <> 0 Then
             ADVSearchFindButton.Enabled = False
         Else
             ADVSearchFindButton.Enabled = True
@@ -430,42 +427,41 @@ ErrorHandler:
     Public Sub buildSummary(ByVal InputSoFar As String, ByVal FieldName As String, ByRef Summary As String, ByVal Seperator As String)
         Dim startsWithPart As String
         Dim inPart As String
-        Dim complateSummaryPart As String
-        Dim code As String
-        Dim data As String
-        Dim exact_part, starts_with_part As String
-        data = ""
-        code = ""
+        Dim CompleteSummaryPart As String
+        Dim Word As String
+        Dim Words As String
+        Words = ""
+        Word = ""
         inPart = ""
         startsWithPart = ""
-        complateSummaryPart = ""
+        CompleteSummaryPart = ""
         ' The trailing space ends the last word the same way as the others, so it is extracted
         ' too.
-        data = UCase(InputSoFar) & " "
-        code = ExtractCode(data, -1, " ")
-        Do While code <> ""
+        Words = UCase(InputSoFar) & " "
+        Word = ExtractCode(Words, -1, " ")
+        Do While Word <> ""
             ' Words containing "*" are shown as prefixes, and all other words as exact values. For
             ' "high st*" under "Street/Road/Av", the result is "Street/Road/Av='HIGH' starts with
             ' 'ST*'".
-            If InStr(code, "*") > 0 Then
+            If InStr(Word, "*") > 0 Then
                 'starts with part
                 If startsWithPart <> "" Then startsWithPart = startsWithPart & ","
-                startsWithPart = startsWithPart & "'" & code & "'"
+                startsWithPart = startsWithPart & "'" & Word & "'"
             Else
                 'in part
                 If inPart <> "" Then inPart = inPart & ","
-                inPart = inPart & "'" & code & "'"
+                inPart = inPart & "'" & Word & "'"
             End If
-            code = ExtractCode(data, -1, " ")
+            Word = ExtractCode(Words, -1, " ")
         Loop
-        If inPart <> "" Or startsWithPart <> "" Then complateSummaryPart = FieldName
-        If inPart <> "" Then complateSummaryPart = complateSummaryPart & "=" & inPart
-        If startsWithPart <> "" Then complateSummaryPart = complateSummaryPart & " starts with " & startsWithPart
-        If complateSummaryPart <> "" Then
+        If inPart <> "" Or startsWithPart <> "" Then CompleteSummaryPart = FieldName
+        If inPart <> "" Then CompleteSummaryPart = CompleteSummaryPart & "=" & inPart
+        If startsWithPart <> "" Then CompleteSummaryPart = CompleteSummaryPart & " starts with " & startsWithPart
+        If CompleteSummaryPart <> "" Then
             ' The separator goes only between parts. Each part ends with a newline, so the
             ' separator opens the next line.
             If Summary <> "" Then Summary = Summary & Seperator
-            Summary = Summary & complateSummaryPart & vbNewLine
+            Summary = Summary & CompleteSummaryPart & vbNewLine
         End If
     End Sub
 
@@ -523,7 +519,6 @@ ErrorHandler:
     Public Sub SelectFromTree(ByVal ListSelectedIndex As Long, ByVal ShowLicienceDetails As Integer, ByVal DisplayErrors As Integer)
         Dim AddressID As String
         Dim Current_Forms_Caption As String
-        Dim LookupNodeDescription As String
         On Error Resume Next
         If QueryInProgress <> 0 Then Exit Sub
         QueryInProgress = -1
@@ -584,7 +579,7 @@ ErrorHandler:
                 SaveString = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " ?>" & "<data>" & "<LookupListVersion>" & GetLookupListVersion() & "</LookupListVersion></data>"
                 ' The flag file only needs to exist. loadcombodata checks for its presence, and
                 ' UpdateList deletes it after a successful download.
-                FileWriteTextOverright((FileName_UpdatesAvalFilename), SaveString)
+                FileWriteTextOverright(FileName_UpdatesAvalFilename, SaveString)
                 DownloadButton.Visible = True
             End If
             AdvFirstCheckNewData = True
@@ -599,8 +594,8 @@ ErrorHandler:
         Dim data As String
         ' Returns "" when the version file does not exist.
         GetLookupListVersion = ""
-        If FileExists((FileName_LookupVersion)) Then
-            data = FileGetALLText((FileName_LookupVersion), "", "", 0)
+        If FileExists(FileName_LookupVersion) Then
+            data = FileGetALLText(FileName_LookupVersion, "", "", 0)
             GetLookupListVersion = HTMLGetSection("<LookupListVersion>", data, "</LookupListVersion>", 0)
         End If
     End Function

@@ -54,7 +54,7 @@ Friend Class frmAddress
             With AddressObj
                 ' The index is the list position. It matches the order the lines came from
                 ' GetFullAddressLineForSelection, so the list must keep that order.
-                If .GetFullAddressRecord((AddressList.SelectedIndex)) Then
+                If .GetFullAddressRecord(AddressList.SelectedIndex) Then
                     ' ret is only set True here. Only frmAddress_Load clears it.
                     ret = 1
                     Me.Cursor = Cursors.Arrow
@@ -148,7 +148,7 @@ Friend Class frmAddress
         'Find On Main Screen
         '******************************************************
         Dim oldtitle As String
-        Dim fulladdress As String
+        Dim StopMessage As String
 
         Try
 
@@ -157,10 +157,10 @@ Friend Class frmAddress
             If Command2.Text = "STOP" Then
                 Me.Cursor = Cursors.WaitCursor
                 Me.Text = "Stopped... Problems with internet connection"
-                fulladdress = ("You have stopped the lookup process!" & vbNewLine & vbNewLine)
-                fulladdress = fulladdress & "If the lookup program had been taking a long time to search it may be your are having problems accessing the internet, or you personall firewall is stopping communication." & vbNewLine & vbNewLine
-                fulladdress = fulladdress & "Make sure you have access to internet and no firewalls are stopping communication" & vbNewLine & vbNewLine
-                MsgBox(fulladdress, MsgBoxStyle.ApplicationModal + MsgBoxStyle.Information, "TelteLix Lookup COM Object")
+                StopMessage = "You have stopped the lookup process!" & vbNewLine & vbNewLine
+                StopMessage = StopMessage & "If the lookup program had been taking a long time to search it may be your are having problems accessing the internet, or you personall firewall is stopping communication." & vbNewLine & vbNewLine
+                StopMessage = StopMessage & "Make sure you have access to internet and no firewalls are stopping communication" & vbNewLine & vbNewLine
+                MsgBox(StopMessage, MsgBoxStyle.ApplicationModal + MsgBoxStyle.Information, "TelteLix Lookup COM Object")
                 Exit Sub
             End If
 
@@ -174,7 +174,7 @@ Friend Class frmAddress
             With AddressObj
 
                 Command2.Text = "STOP"
-                If .GetFullAddressToList((InpPostcode.Text)) Then
+                If .GetFullAddressToList(InpPostcode.Text) Then
 
                     ' With no path set there is nowhere to check updates against, so the check is
                     ' skipped.
